@@ -201,21 +201,21 @@ Partial Public Class Behandlung
             ' Options 9103 to 9106 override captions, and an empty option keeps the existing text.
             ' These run after the mail-client captions, so a non-empty option 9105 replaces the
             ' text set earlier.
-            menutext = Get_Option(9103, True)
+            menutext = DB.Get_Option(9103, True)
             If menutext <> "" Then
                 AbschlussUndSofortrechnungToolStripMenuItem.Text = menutext
             End If
 
-            menutext = Get_Option(9104, True)
+            menutext = DB.Get_Option(9104, True)
             If menutext <> "" Then
                 AbschlussUndSofortrechungAlsPDFToolStripMenuItem.Text = menutext
             End If
 
-            menutext = Get_Option(9105, True)
+            menutext = DB.Get_Option(9105, True)
             If menutext <> "" Then
                 AbschlussUndSofortrechnungAlsOutlookMailToolStripMenuItem.Text = menutext
             End If
-            menutext = Get_Option(9106, True)
+            menutext = DB.Get_Option(9106, True)
             If menutext <> "" Then
                 AbschlussUndVerbuchenOhneRGQuittungToolStripMenuItem.Text = menutext
             End If
@@ -233,9 +233,9 @@ Partial Public Class Behandlung
                     ' Only the first 10 characters of the invoice number are used as nrfaktura. A
                     ' non-numeric value makes CLng throw, the empty Catch swallows it, and all
                     ' reminder items stay hidden. Only the first open-reminder row is evaluated.
-                    Get_Tabledata("Mahnung", "", "Select * from View_Offene_Mahnungen where nrfaktura=" & CLng(Left(Behandungdetail1.txtrgnummer.Text, 10)).ToString(), "", False, Nothing)
-                    If dsdaten.Tables(0).Rows.Count > 0 Then
-                        Mahnstufe = dsdaten.Tables(0).Rows(0).Item("Mahnstufe")
+                    DB.Get_Tabledata("Mahnung", "", "Select * from View_Offene_Mahnungen where nrfaktura=" & CLng(Microsoft.VisualBasic.Left(Behandungdetail1.txtrgnummer.Text, 10)).ToString(), "", False, Nothing)
+                    If DB.dsDaten.Tables(0).Rows.Count > 0 Then
+                        Mahnstufe = DB.dsDaten.Tables(0).Rows(0).Item("Mahnstufe")
                         ' Reminder levels other than 1, 2 and 3 show no reminder item.
                         Select Case Mahnstufe
                             Case 1
@@ -255,7 +255,7 @@ Partial Public Class Behandlung
 
             'Security nachführen
 
-            If UCase(Get_Option(60020, True)) = "FALSE" Then Exit Sub
+            If UCase(DB.Get_Option(60020, True)) = "FALSE" Then Exit Sub
             ' Reached only when option 60020 is not "FALSE" in any letter case. Form security is
             ' applied after all the enabling above, so whatever it switches off stays off.
             Dim mysec As DPMSecurity

@@ -1,0 +1,3 @@
+Public Class Mahnungen
+
+End Class

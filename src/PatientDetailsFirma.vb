@@ -1,0 +1,7 @@
+Public Class PatientDetailsFirma
+
+    Public Property HasChanges As Boolean
+    Public Property PatientNr As Integer
+    Public Property Patientname As String = ""
+
+End Class

@@ -1,0 +1,5 @@
+Public Class clsMailClient
+    Public Enum EmpfangerFrom
+        Behandlung
+    End Enum
+End Class

@@ -1,0 +1,4 @@
+Public Class clsMobile
+    Public Sub Transfer_Patientenstamm()
+    End Sub
+End Class

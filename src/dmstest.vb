@@ -1,0 +1,3 @@
+Public Class dmstest
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmAgenda
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmAkonto
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmAuswertung
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmDokumentList
+
+End Class

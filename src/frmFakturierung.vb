@@ -1,0 +1,3 @@
+Public Class frmFakturierung
+
+End Class

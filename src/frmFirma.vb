@@ -1,0 +1,5 @@
+Public Class frmFirma
+
+    Public Property Firmanr As Integer
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmFormSelector
+
+End Class

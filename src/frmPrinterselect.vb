@@ -1,0 +1,3 @@
+Public Class frmPrinterselect
+
+End Class

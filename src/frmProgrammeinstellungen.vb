@@ -1,0 +1,3 @@
+Public Class frmProgrammeinstellungen
+
+End Class

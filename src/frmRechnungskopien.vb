@@ -1,0 +1,3 @@
+Public Class frmRechnungskopien
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmSQLCript
+
+End Class

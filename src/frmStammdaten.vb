@@ -1,0 +1,3 @@
+Public Class frmStammdaten
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmSuche
+
+End Class

@@ -1,0 +1,5 @@
+Public Class frmSysadminTableSelector
+
+    Public Tablename As String = ""
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmTexteditor
+
+End Class

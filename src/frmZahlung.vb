@@ -1,0 +1,3 @@
+Public Class frmZahlung
+
+End Class

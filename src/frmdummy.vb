@@ -1,0 +1,3 @@
+Public Class frmdummy
+
+End Class

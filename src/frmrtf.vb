@@ -1,0 +1,3 @@
+Public Class frmrtf
+
+End Class

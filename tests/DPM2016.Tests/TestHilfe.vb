@@ -1,0 +1,67 @@
+''' <summary>Hilfen für die Tests: Datenbankverbindung und das Beantworten modaler Dialoge.</summary>
+Public Module TestHilfe
+
+    ''' <summary>Verbindet mit der Datenbank aus DPM_DB (sonst der Vorgabe dpm).</summary>
+    Public Sub Verbinden()
+        Dim name As String = Environment.GetEnvironmentVariable("DPM_DB")
+        If Not String.IsNullOrEmpty(name) Then
+            DPM2016.My.MySettings.Default.ConnectionString = "Host=localhost;Port=5432;Database=" & name & ";Username=dpm;Password=dpm"
+        End If
+    End Sub
+
+    Public Function Wert(sql As String, Optional parameter As Object = "") As String
+        Using db As New clsDB
+            Return db.Get_Datavalue(sql, parameter)
+        End Using
+    End Function
+
+    Public Sub Ausfuehren(sql As String)
+        Using db As New clsDB
+            db.Exec_SQL(sql)
+        End Using
+    End Sub
+
+End Module
+
+''' <summary>
+''' Klickt, solange es lebt, in jedem offenen modalen Dialog den Knopf mit dem Text knopf
+''' (WinForms-Timer, läuft also in der Nachrichtenschleife des Dialogs).
+''' </summary>
+Public Class DialogKlicker
+    Implements IDisposable
+
+    Private WithEvents timer As New Timer With {.Interval = 100}
+    Private ReadOnly knopf As String
+    Public Geklickt As Integer
+
+    Public Sub New(knopf As String)
+        Me.knopf = knopf
+        timer.Start()
+    End Sub
+
+    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If Not f.Modal Then Continue For
+            Dim b As Button = Finde_Knopf(f)
+            If b IsNot Nothing Then
+                Geklickt += 1
+                b.PerformClick()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Function Finde_Knopf(parent As Control) As Button
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = knopf Then Return CType(c, Button)
+            Dim b As Button = Finde_Knopf(c)
+            If b IsNot Nothing Then Return b
+        Next
+        Return Nothing
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+
+End Class
