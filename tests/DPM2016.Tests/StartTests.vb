@@ -12,4 +12,48 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TSql_top_und_insert_ohne_into_laufen()
+        Using db As New clsDB
+            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where nrprivat>0 order by name, vorname, ort,nrprivat", "", False, Nothing)
+            Assert.Equal(1, db.dsDaten.Tables(0).Rows.Count)
+            db.Exec_SQL("Insert behandlungsdateien (nrbehandlung,dateiverweis,mutierer) values(90001,'start.pdf',1)")
+            Assert.Equal("start.pdf", db.Get_Datavalue("select dateiverweis from behandlungsdateien where nrbehandlung=90001", ""))
+            db.Exec_SQL("delete from behandlungsdateien where nrbehandlung=90001")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Update_Data_schreibt_neue_und_geaenderte_Zeilen_zurueck()
+        Using db As New clsDB
+            Dim nr As Integer = db.Get_DBKey("Privat")
+            Assert.Equal(CInt(db.Get_Datavalue("select max(nrprivat) from privat", "")) + 1, nr)
+            Assert.True(db.Get_DBKey("firma") >= 50000)
+
+            db.Get_Tabledata("Privat", " where nrprivat=0", "", "", False, Nothing)
+            Dim neu As DataRow = db.dsDaten.Tables(0).NewRow
+            neu.ItemArray = db.dsDaten.Tables(0).Rows(0).ItemArray
+            neu("nrprivat") = nr
+            neu("name") = "Start"
+            db.dsDaten.Tables(0).Rows.Add(neu)
+            db.Update_Data()
+
+            db.Get_Tabledata("Privat", " where nrprivat=" & nr, "", "", False, Nothing)
+            db.dsDaten.Tables(0).Rows(0)("vorname") = "Geändert"
+            db.Update_Data()
+            Assert.Equal("Start Geändert", db.Get_Datavalue("select name || ' ' || vorname from privat where nrprivat=@p1", nr))
+            db.Exec_SQL("delete from privat where nrprivat=" & nr)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Anmeldung_mit_falschem_Kennwort_wird_abgelehnt()
+        Dim frm As New frmLogin
+        Globals.LogedIn = False
+        Assert.False(frm.Anmelden("admin", "falsch"))
+        Assert.False(Globals.LogedIn)
+        Assert.True(frm.Anmelden("admin", "admin"))
+        Assert.True(Globals.LogedIn)
+    End Sub
+
 End Class
