@@ -283,7 +283,7 @@ Partial Public Class Behandlung
         If Auftragsmanagement Then treebehandlungen.ContextMenuStrip = ctxMenuAuftragsamanagement
     End Sub
 
-    Private Sub treebehandlungen_Click(sender As Object, e As EventArgs)
+    Private Sub treebehandlungen_Click(sender As Object, e As EventArgs) Handles treebehandlungen.AfterNodeSelect
 
         nodeselected()
 
@@ -349,7 +349,7 @@ Partial Public Class Behandlung
         sender.value = Now
     End Sub
 
-    Private Sub SuperTabControl1_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs)
+    Private Sub SuperTabControl1_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles SuperTabControl1.SelectedTabChanged
         Try
             refresh_tabs()
         Catch ex As Exception
@@ -384,7 +384,7 @@ Partial Public Class Behandlung
     ''' The menu text decides the kind. Status 4 starts an estimate or quote, and status 1 starts an
     ''' open treatment or project, matching the tree groups.
     ''' </summary>
-    Private Sub tsbtnnewbehandlung_Click(sender As Object, e As EventArgs)
+    Private Sub tsbtnnewbehandlung_Click(sender As Object, e As EventArgs) Handles tsbtnnewbehandlung.Click
         If Globals.Applicationtype = Globals.ApplicationTypes.Projektabrechnung Then
             If NeueBehandlungToolStripMenuItem1.Text = "Neue Offerte" Then
                 Neue_Behandlung(4)

@@ -12,7 +12,7 @@ Imports DevComponents.AdvTree.Layout
 Partial Public Class Behandlung
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub ctxmenubehandlung_Opening(sender As Object, e As CancelEventArgs)
+    Private Sub ctxmenubehandlung_Opening(sender As Object, e As CancelEventArgs) Handles ctxmenubehandlung.Opening
         'Menues fuer Behandlungen aller Stati initial freischalten et vice versa
         Try
 
@@ -277,7 +277,7 @@ Partial Public Class Behandlung
     ''' Verrechnet decides the path: 0 means reset after confirmation, 1 means cancel the invoice
     ''' first, 2 means payments exist and nothing is reset.
     ''' </summary>
-    Private Sub BehandlungZurücksetzenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BehandlungZurücksetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BehandlungZurücksetzenToolStripMenuItem.Click
 
         Dim db As clsdb = New clsDB
         Dim behandlungsnummer As Integer = CType(treebehandlungen.SelectedNode.Tag, Integer)
@@ -552,45 +552,45 @@ Partial Public Class Behandlung
     ''' <summary>
     ''' 4 is the status a reset cost estimate returns to in Behandlung_Zurücksetzen.
     ''' </summary>
-    Private Sub NeuerKostenvoranschalgToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NeuerKostenvoranschalgToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeuerKostenvoranschlagToolStripMenuItem.Click
         Neue_Behandlung(4)
     End Sub
 
-    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         Get_Behandlungen()
     End Sub
 
-    Private Sub KopieErstellenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KopieErstellenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopieErstellenToolStripMenuItem.Click
 
 
         Rg_Funktionen.Rechnungskopie(treebehandlungen.SelectedNode.Tag.ToString, False, False, False)
 
     End Sub
 
-    Private Sub SofortRechnungDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SofortRechnungDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SofortRechnungDruckenToolStripMenuItem.Click
 
         Behandungdetail1.Sofortrechung_normal()
 
     End Sub
 
-    Private Sub VorschauToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VorschauToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VorschauToolStripMenuItem.Click
         Behandungdetail1.VorschaRechnungToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub EntwurfToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EntwurfToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EntwurfToolStripMenuItem.Click
         Behandungdetail1.DesignRechnungToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub RechungKVVorschauToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RechungKVVorschauToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RechungKVVorschauToolStripMenuItem.Click
         Behandungdetail1.VorschaRechnungToolStripMenuItem_Click(sender, e)
 
     End Sub
 
-    Private Sub RechnungKVEntwurfToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RechnungKVEntwurfToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RechnungKVEntwurfToolStripMenuItem.Click
         Behandungdetail1.DesignRechnungToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub treebehandlungen_AfterNodeSelect(sender As Object, e As AdvTreeNodeEventArgs)
+    Private Sub treebehandlungen_AfterNodeSelect(sender As Object, e As AdvTreeNodeEventArgs) Handles treebehandlungen.AfterNodeSelect
 
     End Sub
 
@@ -604,7 +604,7 @@ Partial Public Class Behandlung
 
 
 
-    Private Sub AlsPDFToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlsPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlsPDFToolStripMenuItem.Click
 
         ' Same call as the printer copy except for the third argument, which is True here.
         Rg_Funktionen.Rechnungskopie(treebehandlungen.SelectedNode.Tag.ToString, False, True, False)
@@ -613,7 +613,7 @@ Partial Public Class Behandlung
 
 
 
-    Private Sub ÜberDruckerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ÜberDruckerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÜberDruckerToolStripMenuItem.Click
 
         Rg_Funktionen.Rechnungskopie(treebehandlungen.SelectedNode.Tag.ToString, False, False, False)
 
@@ -643,11 +643,11 @@ Partial Public Class Behandlung
 
     End Sub
 
-    Private Sub AlsPdfToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub AlsPdfToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AlsPdfToolStripMenuItem1.Click
         Behandungdetail1.Sofortrechnung_als_pdf(False, 0)
     End Sub
 
-    Private Sub AlsMailToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlsMailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlsMailToolStripMenuItem.Click
         ' Same method as the plain PDF item, called with True and 1 instead of False and 0.
         Behandungdetail1.Sofortrechnung_als_pdf(True, 1)
     End Sub

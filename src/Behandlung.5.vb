@@ -1,39 +1,39 @@
 Partial Public Class Behandlung
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub AbschlussMitRecallAnzeigeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AbschlussMitRecallAnzeigeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbschlussMitRecallAnzeigeToolStripMenuItem.Click
         ' The second argument is True here and False in the handler for closing without recall
         ' display.
         Behandlung_Abschliessen(treebehandlungen.SelectedNode.Tag.ToString, True)
     End Sub
 
-    Private Sub AbshlussOhneRecallAnzeigeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AbshlussOhneRecallAnzeigeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbshlussOhneRecallAnzeigeToolStripMenuItem.Click
         Behandlung_Abschliessen(treebehandlungen.SelectedNode.Tag.ToString, False)
     End Sub
-    Private Sub AlsPDFPerMailToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlsPDFPerMailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlsPDFPerMailToolStripMenuItem.Click
         rg_Funktionen.Rechnungskopie(treebehandlungen.SelectedNode.Tag.ToString, False, True, True)
     End Sub
-    Private Sub AbschlussUndSofortrechnungAlsOutlookMailToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AbschlussUndSofortrechnungAlsOutlookMailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbschlussUndSofortrechnungAlsOutlookMailToolStripMenuItem.Click
         ' The treatment is closed before the invoice is produced, and the recall is shown last.
         BehandlungabschliessenToolStripMenuItem1_Click(sender, e)
         AlsMailToolStripMenuItem_Click(sender, e)
         Do_Show_Recall()
     End Sub
-    Private Sub AbschlussUndSofortrechnungToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AbschlussUndSofortrechnungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbschlussUndSofortrechnungToolStripMenuItem.Click
         BehandlungabschliessenToolStripMenuItem1_Click(sender, e)
         SofortRechnungDruckenToolStripMenuItem_Click(sender, e)
         Do_Show_Recall()
     End Sub
-    Private Sub AbschlussUndSofortrechungAlsPDFToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AbschlussUndSofortrechungAlsPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbschlussUndSofortrechungAlsPDFToolStripMenuItem.Click
         BehandlungabschliessenToolStripMenuItem1_Click(sender, e)
         AlsPdfToolStripMenuItem1_Click(sender, e)
         Do_Show_Recall()
     End Sub
-    Private Sub AbschlussUndVerbuchenOhneRGQuittungToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AbschlussUndVerbuchenOhneRGQuittungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbschlussUndVerbuchenOhneRGQuittungToolStripMenuItem.Click
         Behandlung_Abschliessen(treebehandlungen.SelectedNode.Tag.ToString, True)
     End Sub
 
-    Private Sub ErsteMahnungDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ErsteMahnungDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErsteMahnungDruckenToolStripMenuItem.Click, ZweiteMahnungDruckenToolStripMenuItem.Click, LetzteMahnungDruckenToolStripMenuItem.Click
         Try
             ' The branch is chosen by the sender's Name at run time, so each Case string must
             ' match a menu item's Name exactly. A renamed item matches no Case and does nothing,
@@ -55,87 +55,87 @@ Partial Public Class Behandlung
 
         End Try
     End Sub
-    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles tsamnew.Click
         NeueBehandlungToolStripMenuItem1_Click(sender, e)
     End Sub
-    Private Sub tsamdelete_Click(sender As Object, e As EventArgs)
+    Private Sub tsamdelete_Click(sender As Object, e As EventArgs) Handles tsamdelete.Click
 
         BehandlungLöschenToolStripMenuItem1_Click(sender, e)
     End Sub
-    Private Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem10.Click
         BehandlungabschliessenToolStripMenuItem1_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem11_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem11_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem11.Click
         AbschlussMitRecallAnzeigeToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem12_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem12_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem12.Click
         AbshlussOhneRecallAnzeigeToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem13_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem13_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem13.Click
         AbschlussUndSofortrechnungToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem14.Click
         AbschlussUndSofortrechungAlsPDFToolStripMenuItem_Click(sender, e)
 
     End Sub
 
-    Private Sub ToolStripMenuItem15_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem15_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem15.Click
         AbschlussUndSofortrechnungAlsOutlookMailToolStripMenuItem_Click(sender, e)
 
     End Sub
 
-    Private Sub ToolStripMenuItem16_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem16_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem16.Click
         AbschlussUndVerbuchenOhneRGQuittungToolStripMenuItem_Click(sender, e)
 
     End Sub
 
-    Private Sub ToolStripMenuItem17_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem17_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem17.Click
         BehandlungZurücksetzenToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem18_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem18_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem18.Click
         BehandlunKopierenToolStripMenuItem1_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem20_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem20_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem20.Click
         VorschauToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem21_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem21_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem21.Click
         EntwurfToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem22_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem22_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem22.Click
 
         AlsPdfToolStripMenuItem1_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem23_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem23_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem23.Click
         AlsMailToolStripMenuItem_Click(sender, e)
 
     End Sub
 
-    Private Sub ToolStripMenuItem25_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem25_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem25.Click
         AlsPDFToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem26_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem26_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem26.Click
         ÜberDruckerToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem27_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem27_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem27.Click
         AlsPDFPerMailToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem29_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem29_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem29.Click
         RechungKVVorschauToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem30_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem30_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem30.Click
         RechnungKVEntwurfToolStripMenuItem_Click(sender, e)
     End Sub
 
@@ -178,11 +178,11 @@ Partial Public Class Behandlung
         Me.Behandungdetail1.Vorschau_Offerte(4)
     End Sub
 
-    Private Sub ToolStripMenuItem19_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem19_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem19.Click
         Me.Behandungdetail1.Sofortrechung_normal()
     End Sub
 
-    Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem24.Click
         KopieErstellenToolStripMenuItem_Click(sender, e)
     End Sub
 
@@ -232,7 +232,7 @@ Partial Public Class Behandlung
         Me.Behandungdetail1.Vorschau_Offerte(25)
     End Sub
 
-    Private Sub ctxMenuAuftragsamanagement_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub ctxMenuAuftragsamanagement_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxMenuAuftragsamanagement.Opening
         Dim intstatus As Integer
 
         Try
