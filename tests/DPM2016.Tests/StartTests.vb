@@ -5,6 +5,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Start_im_Demo_Modus_oeffnet_das_Patientenfenster_auf_dem_ersten_Patienten()
+        If Wert("select count(*) from benutzer where login=@p1", Environment.UserName) = "0" Then
+            Ausfuehren("insert into benutzer (nrbenutzer, name, login, passwort, aktiv) select max(nrbenutzer)+1, 'Test', '" & Environment.UserName & "', '', true from benutzer")
+        End If
+        Dim f As New frmMain
+        Using k As New DialogKlicker("OK")
+            f.Show()
+            Assert.Equal(1, k.Geklickt)
+        End Using
+        Assert.True(License.DemoMode)
+        Assert.True(Globals.LogedIn)
+        Dim p As Patient = f.MdiChildren.OfType(Of Patient).Single
+        Assert.Equal(Wert("select nrprivat from privat where nrprivat>0 order by name, vorname, ort, nrprivat limit 1"), p.PatientNr.ToString)
+        Assert.Equal(DPM2016.My.MySettings.Default.SoftwareType & " - " & Globals.Databasename, f.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub Option_die_fehlt_ist_leer()
         Using db As New clsDB
             Assert.Equal("", db.Get_Option(123456, True))
