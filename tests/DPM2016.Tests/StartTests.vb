@@ -6,9 +6,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Start_im_Demo_Modus_oeffnet_das_Patientenfenster_auf_dem_ersten_Patienten()
-        If Wert("select count(*) from benutzer where login=@p1", Environment.UserName) = "0" Then
-            Ausfuehren("insert into benutzer (nrbenutzer, name, login, passwort, aktiv) select max(nrbenutzer)+1, 'Test', '" & Environment.UserName & "', '', true from benutzer")
-        End If
+        Ausfuehren("insert into benutzer (nrbenutzer, name, login, passwort, aktiv) values (90001, 'Test', '" & Environment.UserName & "', '', true)")
         Dim f As New frmMain
         Using k As New DialogKlicker("OK")
             f.Show()
@@ -20,6 +18,7 @@ Public Class StartTests
         Assert.Equal(Wert("select nrprivat from privat where nrprivat>0 order by name, vorname, ort, nrprivat limit 1"), p.PatientNr.ToString)
         Assert.Equal(DPM2016.My.MySettings.Default.SoftwareType & " - " & Globals.Databasename, f.Text)
         f.Close()
+        Ausfuehren("delete from benutzer where nrbenutzer=90001")
     End Sub
 
     <Fact>
