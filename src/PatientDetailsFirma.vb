@@ -1,7 +1,7 @@
+''' <summary>
+''' Stammdaten in der Projektabrechnung (Option 40000): dieselbe privat-Zeile und derselbe Code wie
+''' PatientDetails (geerbt); der Name heisst hier "Name/Firma".
+''' </summary>
 Public Class PatientDetailsFirma
-
-    Public Property HasChanges As Boolean
-    Public Property PatientNr As Integer
-    Public Property Patientname As String = ""
 
 End Class
