@@ -160,7 +160,18 @@ Public Class clsDB
 
     ''' <summary>Kind "Patient" sucht in privat, "Firma" in firma; -1 wenn nichts gewählt wurde.</summary>
     Public Function Search(kind As String, text As String) As Integer
-        Return -1
+        Dim frm As New frmSuche
+        Dim nr As Integer = -1
+        ' One match is returned at once; several are shown in frmSuche to choose from.
+        Select Case frm.Suchen(kind, text)
+            Case 0
+            Case 1
+                nr = frm.Treffer.Rows(0).Item("nr")
+            Case Else
+                If frm.ShowDialog() = DialogResult.OK Then nr = frm.Nummer
+        End Select
+        frm.Dispose()
+        Return nr
     End Function
 
     ''' <summary>Sichert die Datenbank mit pg_dump (Archivformat) in die Datei.</summary>
