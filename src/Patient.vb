@@ -370,7 +370,7 @@ Public Class Patient
         PrintLine(1, "PATID=" & Me.PatientNr.ToString)
         PrintLine(1, "LASTNAME=" & db.dsDaten.Tables(0).Rows(0).Item("name").ToString)
         PrintLine(1, "FIRSTNAME=" & db.dsDaten.Tables(0).Rows(0).Item("vorname").ToString)
-        PrintLine(1, "BIRTYDAY=" & Format(db.dsDaten.Tables(0).Rows(0).Item("gebdat").ToString, "yyyyMMdd"))
+        PrintLine(1, "BIRTYDAY=" & Format(db.dsDaten.Tables(0).Rows(0).Item("gebdat"), "yyyyMMdd"))
         ' Only "1" maps to F. Any other value, including an empty one, is written as M.
         If db.dsDaten.Tables(0).Rows(0).Item("geschlecht").ToString = "1" Then
             PrintLine(1, "SEX=F")
