@@ -559,7 +559,7 @@ insert into optionen (nroption, wert, beschreibung) values
     (9105,   '',        'Menütext Abschluss und Sofortrechnung als Mail'),
     (9106,   '',        'Menütext Abschluss und verbuchen ohne RG/Quittung'),
     (9805,   'Outlook', 'Name des Mailprogramms (Menütexte)'),
-    (9998,   '/tmp',    'VTX: Verzeichnis für <PatientNr>.ini'),
+    (9998,   '/tmp/',   'VTX: Verzeichnis für <PatientNr>.ini'),  -- ends in /: Mono reads the \ before the file name in the program call as an escape
     (9999,   'stubs/vtx_bildprogramm.sh', 'VTX: Bildprogramm (leer = keine VTX-Schaltflächen)'),
     (10000,  'False',   'Rabatt nur auf nicht absolute Leistungen'),
     (40000,  'False',   'Projektabrechnung (Kunden, Projekte)'),
