@@ -24,6 +24,11 @@ Public Class PatientAbrechnung
         HasChanges = True
     End Sub
 
+    ''' <summary>A closed window's control stops listening, so it no longer saves or renames on PatSaved.</summary>
+    Private Sub PatientAbrechnung_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        evh = Nothing
+    End Sub
+
     Private Sub evh_PatSaved(Nr As Integer) Handles evh.PatSaved
         If Nr <> PatientNr Then Exit Sub
         PatientDetails.Speichern(Me, Nr)

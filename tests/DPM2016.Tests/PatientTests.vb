@@ -79,6 +79,9 @@ Public Class PatientTests
     Public Sub Speichern_schreibt_die_Felder_und_der_Titel_folgt_dem_Namen()
         Using frm As New Patient
             frm.PatientNr = 93005
+            Using geschlossen As New Patient    ' a closed window on the same patient must neither save nor rename
+                geschlossen.PatientNr = 93005
+            End Using
             frm.PatientDetails1.txtVorname.Text = "Neu"
             frm.PatientDetails1.ddtGEBDAT.Text = "02.03.1990"
             frm.PatientDetails1.cbboxgeschlecht.SelectedIndex = 1
