@@ -96,7 +96,7 @@ create table privat (                 -- patients and other persons; row nrpriva
     telp               varchar default '',
     mail               varchar default '',
     gebdat             timestamp,
-    geschlecht         varchar default '',
+    geschlecht         varchar default '',       -- '1' weiblich, '2' männlich (VTX export: 1 = F)
     ahvnr              varchar default '',
     gln                varchar default '',
     zazrecall          integer default 0,        -- recall interval in months
@@ -559,8 +559,8 @@ insert into optionen (nroption, wert, beschreibung) values
     (9105,   '',        'Menütext Abschluss und Sofortrechnung als Mail'),
     (9106,   '',        'Menütext Abschluss und verbuchen ohne RG/Quittung'),
     (9805,   'Outlook', 'Name des Mailprogramms (Menütexte)'),
-    (9998,   '',        'VTX: Verzeichnis für <PatientNr>.ini'),
-    (9999,   '',        'VTX: Bildprogramm (leer = keine VTX-Schaltflächen)'),
+    (9998,   '/tmp/',   'VTX: Verzeichnis für <PatientNr>.ini'),  -- ends in /: Mono reads the \ before the file name in the program call as an escape
+    (9999,   'stubs/vtx_bildprogramm.sh', 'VTX: Bildprogramm (leer = keine VTX-Schaltflächen)'),
     (10000,  'False',   'Rabatt nur auf nicht absolute Leistungen'),
     (40000,  'False',   'Projektabrechnung (Kunden, Projekte)'),
     (40001,  'False',   'Auftragsmanagement'),
@@ -592,19 +592,19 @@ insert into privat (nrprivat, name, vorname, strasse, plz, ort, telp, mail, gebd
     (0, '', '', '', '', '', '', '', null, '', '', '', 0, false, false, false, false, false, true,
         null, '2024-01-01', '2024-01-01', 1),
     (1, 'Muster', 'Anna', 'Bahnhofstrasse 1', '8001', 'Zürich', '044 211 11 11', 'praxis@example.ch',
-        '1975-03-12', 'W', '756.1111.1111.11', '7601000000001', 0, true, false, false, true, true, true,
+        '1975-03-12', '1', '756.1111.1111.11', '7601000000001', 0, true, false, false, true, true, true,
         '2024-01-01', '2024-01-01', '2024-01-01', 1),
     (2, 'Meier', 'Hans', 'Seestrasse 12', '8002', 'Zürich', '044 222 22 22', 'hans.meier@example.ch',
-        '1960-07-01', 'M', '756.2222.2222.22', '', 6, false, true, false, false, false, true,
+        '1960-07-01', '2', '756.2222.2222.22', '', 6, false, true, false, false, false, true,
         '2024-01-01', '2024-01-01', '2024-01-01', 1),
     (3, 'O''Neill', 'Mary', 'Rue du Lac 3', '1200', 'Genève', '022 333 33 33', 'mary.oneill@example.ch',
-        '1985-11-23', 'W', '756.3333.3333.33', '', 12, true, false, false, false, false, true,
+        '1985-11-23', '1', '756.3333.3333.33', '', 12, true, false, false, false, false, true,
         '2024-01-01', '2024-01-01', '2024-01-01', 1),
     (4, 'Keller', 'Peter', 'Dorfweg 4', '3000', 'Bern', '031 444 44 44', '',
-        '1972-02-14', 'M', '756.4444.4444.44', '', 6, false, false, true, false, false, true,
+        '1972-02-14', '2', '756.4444.4444.44', '', 6, false, false, true, false, false, true,
         '2024-01-01', '2024-01-01', '2024-01-01', 1),
     (5, 'Brunner', 'Lisa', 'Hauptgasse 5', '4000', 'Basel', '061 555 55 55', 'lisa.brunner@example.ch',
-        '2012-09-30', 'W', '756.5555.5555.55', '', 6, true, false, false, false, false, true,
+        '2012-09-30', '1', '756.5555.5555.55', '', 6, true, false, false, false, false, true,
         '2024-01-01', '2024-01-01', '2024-01-01', 1);
 update privat set nrgarant = 4 where nrprivat = 5;   -- Lisa Brunner's legal representative
 
