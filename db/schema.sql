@@ -707,6 +707,32 @@ insert into mailtexte (nrmailtext, bezeichnung, betreff, text) values
 -- Issue 4
 -- ---------------------------------------------------------------------------
 
+-- Column titles of the patient window's tabs Finanzen, Recall, Journal and Dokumente.
+insert into spaltendaten (tabelle, spalte, spaltentitel, sichtbar, reihenfolge) values
+    ('Faktura',           'nrfaktura',     'Rechnung',     true,  1),
+    ('Faktura',           'nrbehandlung',  'Behandlung',   true,  2),
+    ('Faktura',           'datum',         'Datum',        true,  3),
+    ('Faktura',           'betrag',        'Betrag',       true,  4),
+    ('Faktura',           'status',        'Status',       true,  5),
+    ('Zahlung',           'nrzahlung',     'Zahlung',      false, 1),
+    ('Zahlung',           'nrfaktura',     'Rechnung',     true,  2),
+    ('Zahlung',           'datum',         'Datum',        true,  3),
+    ('Zahlung',           'betrag',        'Betrag',       true,  4),
+    ('Zahlung',           'vorauszahlung', 'Vorauszahlung', true, 5),
+    ('Recall',            'id',            'Nr.',          false, 1),
+    ('Recall',            'datum',         'Recall-Datum', true,  2),
+    ('Recall',            'behandler',     'Behandler',    true,  3),
+    ('Recall',            'bemerkung',     'Bemerkung',    true,  4),
+    ('Recall',            'erledigt',      'Erledigt',     true,  5),
+    ('Krankengeschichte', 'id',            'Nr.',          false, 1),
+    ('Krankengeschichte', 'datum',         'Datum',        true,  2),
+    ('Krankengeschichte', 'eintrag',       'Eintrag',      true,  3),
+    ('Krankengeschichte', 'benutzer',      'Benutzer',     true,  4),
+    ('dms_dokument',      'nrdokument',    'Nr.',          false, 1),
+    ('dms_dokument',      'titel',         'Titel',        true,  2),
+    ('dms_dokument',      'dateiname',     'Datei',        true,  3),
+    ('dms_dokument',      'erstellt_am',   'Erstellt am',  true,  4);
+
 
 -- ---------------------------------------------------------------------------
 -- Issue 5

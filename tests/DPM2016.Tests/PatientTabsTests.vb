@@ -1,0 +1,134 @@
+Imports System.ComponentModel
+
+''' <summary>Reiter Finanzen, Recall, Dokumente und Journal des Patientenfensters (Patienten 94001/94002).</summary>
+Public Class PatientTabsTests
+
+    Public Sub New()
+        Verbinden()
+        Using db As New clsDB
+            db.Get_Spaltendata()
+            Spaltendaten = db.dsDaten.Tables(0)
+        End Using
+        ActUser = 1
+    End Sub
+
+    ''' <summary>Zwei Patienten mit je einer Behandlung, Rechnung, Zahlung, Recall, Journal-Eintrag und Dokument.</summary>
+    Private Sub Daten_anlegen()
+        Ausfuehren("delete from zahlung where nrfaktura between 94001 and 94002; delete from faktura where nrfaktura between 94001 and 94002; " &
+                   "delete from behandlu where nrbehandlung between 94001 and 94002; delete from recall where nrpatient between 94001 and 94002; " &
+                   "delete from krankengeschichte where nrpatient between 94001 and 94002; delete from dms_dokument where nrpatient between 94001 and 94002; " &
+                   "delete from privat where nrprivat between 94001 and 94002")
+        For Each nr As Integer In {94001, 94002}
+            Ausfuehren(String.Format("insert into privat (nrprivat, name, vorname) values ({0}, 'Tab', 'P{0}'); " &
+                "insert into behandlu (nrbehandlung, nrpatient) values ({0}, {0}); " &
+                "insert into faktura (nrfaktura, nrhauptfaktura, nrbehandlung, nrpatient, datum, betrag) values ({0}, {0}, {0}, {0}, '2025-01-01', {0}); " &
+                "insert into zahlung (nrfaktura, nrbehandlung, datum, betrag) values ({0}, {0}, '2025-02-01', {0}); " &
+                "insert into recall (nrpatient, datum, nrbehandler, bemerkung) values ({0}, '2026-06-01', 1, 'R{0}'); " &
+                "insert into krankengeschichte (nrpatient, datum, eintrag, mutierer) values ({0}, '2025-01-01', 'K{0}', 1); " &
+                "insert into dms_dokument (nrpatient, titel, dateiname, erstellt_am, aktiv) values ({0}, 'D{0}', 'D{0}.txt', '2025-01-01', true)", nr))
+        Next
+    End Sub
+
+    ''' <summary>Werte einer Spalte in der Reihenfolge des Grids.</summary>
+    Private Function Spalte(grid As DataGridView, name As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(name).Value.ToString).ToArray
+    End Function
+
+    <Fact>
+    Public Sub Jeder_Reiter_zeigt_nur_seinen_Patienten()
+        Daten_anlegen()
+        Dim f As New Finanzen, r As New Recall, d As New clsDokumente, k As New Krankengeschichte
+        Using frm As New Form
+            frm.Controls.AddRange({f, r, d, k})
+            frm.Show()
+            f.Patientnr = 94001 : r.Patientnr = 94001 : d.Patientnr = 94001 : k.Patientnr = 94001
+            Assert.Equal({"94001"}, Spalte(f.c1Rechnungen, "nrfaktura"))
+            Assert.Equal({"94001"}, Spalte(f.c1Zahlungen, "nrfaktura"))
+            Assert.Equal({"R94001"}, Spalte(r.c1Recall, "bemerkung"))
+            Assert.Equal({"D94001"}, Spalte(d.c1Dokumente, "titel"))
+            Assert.Equal({"K94001"}, Spalte(k.c1Journal, "eintrag"))
+            ' Spaltentitel und ausgeblendete Spalten aus spaltendaten
+            Dim spalten As DataGridViewColumnCollection = CType(f.c1Rechnungen, DataGridView).Columns
+            Assert.Equal("Rechnung", spalten("nrfaktura").HeaderText)
+            Assert.False(CType(k.c1Journal, DataGridView).Columns("id").Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Vorgeschlagener_Recall_wird_gespeichert()
+        Daten_anlegen()
+        Dim r As New Recall
+        Using frm As New Form
+            frm.Controls.Add(r)
+            frm.Show()
+            r.SetValues(New Date(2027, 3, 15), 94002, 1)
+            Assert.Equal(New Date(2027, 3, 15), r.dtpDatum.Value.Date)
+            Assert.Equal(1, CInt(r.cbBehandler.SelectedValue))
+            r.btnSpeichern.PerformClick()
+            Assert.Equal("1", Wert("select nrbehandler from recall where nrpatient=94002 and datum='2027-03-15'"))
+            Assert.Equal({"", "R94002"}, Spalte(r.c1Recall, "bemerkung"))
+        End Using
+    End Sub
+
+    ''' <summary>frmMain, dessen Schliessen-Abfrage ohne Anzeige des Fensters ausgelöst wird.</summary>
+    Private Class Hauptfenster
+        Inherits frmMain
+        Public Function Schliessen_abgebrochen() As Boolean
+            Dim e As New CancelEventArgs
+            OnClosing(e)
+            Return e.Cancel
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub Dokument_in_Bearbeitung_haelt_das_Beenden_auf()
+        Daten_anlegen()
+        License.DMS = True
+        Dim archiv As String = DPM2016.My.MySettings.Default.DocArchivPath
+        Try
+            DPM2016.My.MySettings.Default.DocArchivPath = IO.Path.Combine(IO.Path.GetTempPath, "dpm_tabs_archiv")
+            Dim quelle As String = IO.Path.Combine(IO.Path.GetTempPath, "Befund.txt")
+            IO.File.WriteAllText(quelle, "alt")
+            Dim d As New clsDokumente
+            Using frm As New Form, haupt As New Hauptfenster
+                frm.Controls.Add(d)
+                frm.Show()
+                d.Patientnr = 94001
+                d.Dokument_Hinzufuegen(quelle)
+                Assert.Equal({"Befund", "D94001"}, Spalte(d.c1Dokumente, "titel"))
+                d.c1Dokumente.Bookmark = 0
+                Dim kopie As String = d.Dokument_Auschecken()
+                Assert.Equal(1, Filemanagement.Filecollection.Count)
+                Using klicker As New DialogKlicker("No")
+                    Assert.True(haupt.Schliessen_abgebrochen())
+                    Assert.Equal(1, klicker.Geklickt)
+                End Using
+                IO.File.WriteAllText(kopie, "neu")
+                d.Dokument_Zurueckspeichern()
+                Assert.Equal(0, Filemanagement.Filecollection.Count)
+                Assert.False(haupt.Schliessen_abgebrochen())
+                Dim datei As String = d.c1Dokumente.Columns("dateiname").Value.ToString
+                Assert.Equal("neu", IO.File.ReadAllText(IO.Path.Combine(DPM2016.My.MySettings.Default.DocArchivPath, datei)))
+            End Using
+        Finally
+            License.DMS = False
+            DPM2016.My.MySettings.Default.DocArchivPath = archiv
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Neuer_Journaleintrag_steht_zuoberst()
+        Daten_anlegen()
+        Dim k As New Krankengeschichte
+        Using frm As New Form
+            frm.Controls.Add(k)
+            frm.Show()
+            k.Patientnr = 94001
+            k.txtEintrag.Text = "Kontrolle ok"
+            k.btnHinzufuegen.PerformClick()
+            Assert.Equal({"Kontrolle ok", "K94001"}, Spalte(k.c1Journal, "eintrag"))
+            Assert.Equal("Administrator", k.c1Journal.Columns("benutzer").Value.ToString)
+        End Using
+    End Sub
+
+End Class
