@@ -17,11 +17,9 @@ Public Class Finanzen
 
     Public Sub Refresh_Data()
         Dim db As New clsDB
-        Dim spaltentitel As New Tabellenspalte
         db.Get_Tabledata("Faktura", "", "select f.nrfaktura, f.nrbehandlung, f.datum, f.betrag, f.status from faktura f join behandlu b on b.nrbehandlung=f.nrbehandlung " &
                          "where b.nrpatient=@p1 and f.aktiv=true order by f.datum desc, f.nrfaktura desc", "", False, m_patientnr)
         c1Rechnungen.DataSource = db.dsDaten.Tables(0)
-        spaltentitel.Spaltentitel_aktualisieren(c1Rechnungen, "Faktura", db.dsDaten.Tables(0), True)
 
         ' Zahlungen hängen an der Rechnung oder, als Vorauszahlung, an der Behandlung.
         db.Get_Tabledata("Zahlung", "", "select z.nrzahlung, z.nrfaktura, z.datum, z.betrag, z.vorauszahlung from zahlung z where z.aktiv=true and z.status<>9 and " &
@@ -29,8 +27,18 @@ Public Class Finanzen
                          "z.nrfaktura in (select f.nrfaktura from faktura f join behandlu b on b.nrbehandlung=f.nrbehandlung where b.nrpatient=@p1)) " &
                          "order by z.datum desc, z.nrzahlung desc", "", False, m_patientnr)
         c1Zahlungen.DataSource = db.dsDaten.Tables(0)
-        spaltentitel.Spaltentitel_aktualisieren(c1Zahlungen, "Zahlung", db.dsDaten.Tables(0), True)
         db.Dispose()
+    End Sub
+
+    ' Die Spalten entstehen erst beim Binden, auf einem verborgenen Reiter erst, wenn er angezeigt wird.
+    Private Sub c1Rechnungen_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles c1Rechnungen.DataBindingComplete
+        Dim spaltentitel As New Tabellenspalte
+        spaltentitel.Spaltentitel_aktualisieren(c1Rechnungen, "Faktura", c1Rechnungen.DataSource, True)
+    End Sub
+
+    Private Sub c1Zahlungen_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles c1Zahlungen.DataBindingComplete
+        Dim spaltentitel As New Tabellenspalte
+        spaltentitel.Spaltentitel_aktualisieren(c1Zahlungen, "Zahlung", c1Zahlungen.DataSource, True)
     End Sub
 
 End Class

@@ -21,8 +21,6 @@ Public Class Krankengeschichte
         db.Get_Tabledata("Krankengeschichte", "", "select k.id, k.datum, k.eintrag, u.name as benutzer from krankengeschichte k " &
                          "left join benutzer u on u.nrbenutzer=k.mutierer where k.nrpatient=@p1 order by k.datum desc, k.id desc", "", False, m_patientnr)
         c1Journal.DataSource = db.dsDaten.Tables(0)
-        Dim spaltentitel As New Tabellenspalte
-        spaltentitel.Spaltentitel_aktualisieren(c1Journal, "Krankengeschichte", db.dsDaten.Tables(0), True)
         db.Dispose()
     End Sub
 
@@ -40,6 +38,12 @@ Public Class Krankengeschichte
         db.Dispose()
         txtEintrag.Text = ""
         Refresh_KG()
+    End Sub
+
+    ' Die Spalten entstehen erst beim Binden, auf einem verborgenen Reiter erst, wenn er angezeigt wird.
+    Private Sub c1Journal_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles c1Journal.DataBindingComplete
+        Dim spaltentitel As New Tabellenspalte
+        spaltentitel.Spaltentitel_aktualisieren(c1Journal, "Krankengeschichte", c1Journal.DataSource, True)
     End Sub
 
 End Class

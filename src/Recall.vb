@@ -36,8 +36,6 @@ Public Class Recall
         db.Get_Tabledata("Recall", "", "select r.id, r.datum, p.name+' '+p.vorname as behandler, r.bemerkung, r.erledigt from recall r " &
                          "left join privat p on p.nrprivat=r.nrbehandler where r.nrpatient=@p1 and r.aktiv=true order by r.datum desc, r.id desc", "", False, m_patientnr)
         c1Recall.DataSource = db.dsDaten.Tables(0)
-        Dim spaltentitel As New Tabellenspalte
-        spaltentitel.Spaltentitel_aktualisieren(c1Recall, "Recall", db.dsDaten.Tables(0), True)
         db.Dispose()
     End Sub
 
@@ -56,6 +54,12 @@ Public Class Recall
         db.Dispose()
         txtBemerkung.Text = ""
         Refresh_Data()
+    End Sub
+
+    ' Die Spalten entstehen erst beim Binden, auf einem verborgenen Reiter erst, wenn er angezeigt wird.
+    Private Sub c1Recall_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles c1Recall.DataBindingComplete
+        Dim spaltentitel As New Tabellenspalte
+        spaltentitel.Spaltentitel_aktualisieren(c1Recall, "Recall", c1Recall.DataSource, True)
     End Sub
 
 End Class

@@ -23,8 +23,6 @@ Public Class clsDokumente
         db.Get_Tabledata("dms_dokument", "", "select nrdokument, titel, dateiname, erstellt_am from dms_dokument where nrpatient=@p1 and aktiv=true " &
                          "order by erstellt_am desc, nrdokument desc", "", False, m_patientnr)
         c1Dokumente.DataSource = db.dsDaten.Tables(0)
-        Dim spaltentitel As New Tabellenspalte
-        spaltentitel.Spaltentitel_aktualisieren(c1Dokumente, "dms_dokument", db.dsDaten.Tables(0), True)
         db.Dispose()
     End Sub
 
@@ -32,14 +30,22 @@ Public Class clsDokumente
         Refresh_Grid()
     End Sub
 
+    ''' <summary>
+    ''' Pfad aus Teilen, mit dem Trennzeichen des Systems: unter Mono nehmen Directory.CreateDirectory,
+    ''' File.Exists und File.Delete "\" in relativen Pfaden (wie der Vorgabe von DocArchivPath) sonst wörtlich.
+    ''' </summary>
+    Private Function Pfad(ParamArray teile() As String) As String
+        Return String.Join("\", teile).Replace("\", IO.Path.DirectorySeparatorChar)
+    End Function
+
     Private Function Archivdatei(dateiname As String) As String
-        Return My.Settings.DocArchivPath & "\" & dateiname
+        Return Pfad(My.Settings.DocArchivPath, dateiname)
     End Function
 
     ''' <summary>Kopiert die Datei ins Archiv und legt den Dokument-Eintrag des Patienten an.</summary>
     Public Sub Dokument_Hinzufuegen(datei As String)
         Dim dateiname As String = m_patientnr.ToString & "_" & Now.ToString("yyyyMMddHHmmssfff") & "_" & IO.Path.GetFileName(datei)
-        IO.Directory.CreateDirectory(My.Settings.DocArchivPath)
+        IO.Directory.CreateDirectory(Pfad(My.Settings.DocArchivPath))
         IO.File.Copy(datei, Archivdatei(dateiname))
         Dim db As New clsDB
         db.Get_Tabledata("dms_dokument", "", "select * from dms_dokument where nrpatient=@p1", "", False, m_patientnr)
@@ -70,8 +76,8 @@ Public Class clsDokumente
             PreViewDir = db.dsDaten.Tables(0).Rows(0)(2)
             db.Dispose()
         End If
-        IO.Directory.CreateDirectory(PreViewDir)
-        Dim kopie As String = PreViewDir & "\" & c1Dokumente.Columns("dateiname").Value.ToString
+        IO.Directory.CreateDirectory(Pfad(PreViewDir))
+        Dim kopie As String = Pfad(PreViewDir, c1Dokumente.Columns("dateiname").Value.ToString)
         IO.File.Copy(Archivdatei(c1Dokumente.Columns("dateiname").Value.ToString), kopie, True)
         Filemanagement.Filecollection.Add(kopie, nr)
         Return kopie
@@ -128,6 +134,12 @@ Public Class clsDokumente
         If Filemanagement.Filecollection.Contains(nr.ToString) Then Filemanagement.Filecollection.Remove(nr.ToString)
         If IO.File.Exists(datei) Then IO.File.Delete(datei)
         Refresh_Grid()
+    End Sub
+
+    ' Die Spalten entstehen erst beim Binden, auf einem verborgenen Reiter erst, wenn er angezeigt wird.
+    Private Sub c1Dokumente_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles c1Dokumente.DataBindingComplete
+        Dim spaltentitel As New Tabellenspalte
+        spaltentitel.Spaltentitel_aktualisieren(c1Dokumente, "dms_dokument", c1Dokumente.DataSource, True)
     End Sub
 
 End Class

@@ -86,7 +86,8 @@ Public Class PatientTabsTests
         License.DMS = True
         Dim archiv As String = DPM2016.My.MySettings.Default.DocArchivPath
         Try
-            DPM2016.My.MySettings.Default.DocArchivPath = IO.Path.Combine(IO.Path.GetTempPath, "dpm_tabs_archiv")
+            ' die Vorgabe, relativ zum Arbeitsverzeichnis
+            DPM2016.My.MySettings.Default.DocArchivPath = "Demo\Archiv"
             Dim quelle As String = IO.Path.Combine(IO.Path.GetTempPath, "Befund.txt")
             IO.File.WriteAllText(quelle, "alt")
             Dim d As New clsDokumente
@@ -108,7 +109,14 @@ Public Class PatientTabsTests
                 Assert.Equal(0, Filemanagement.Filecollection.Count)
                 Assert.False(haupt.Schliessen_abgebrochen())
                 Dim datei As String = d.c1Dokumente.Columns("dateiname").Value.ToString
-                Assert.Equal("neu", IO.File.ReadAllText(IO.Path.Combine(DPM2016.My.MySettings.Default.DocArchivPath, datei)))
+                Dim archivdatei As String = IO.Path.Combine("Demo", "Archiv", datei)
+                Assert.Equal("neu", IO.File.ReadAllText(archivdatei))
+                ' Löschen entfernt Eintrag und Archivdatei
+                Using New DialogKlicker("Yes")
+                    d.tsbtnLoeschen.PerformClick()
+                End Using
+                Assert.Equal({"D94001"}, Spalte(d.c1Dokumente, "titel"))
+                Assert.False(IO.File.Exists(archivdatei))
             End Using
         Finally
             License.DMS = False
