@@ -712,6 +712,10 @@ insert into mailtexte (nrmailtext, bezeichnung, betreff, text) values
 -- Issue 5
 -- ---------------------------------------------------------------------------
 
+-- "select top 1 * from akonto order by erstellt_am desc" (new advance payment) means the newest row; SQL Server
+-- sorts a NULL last there, PostgreSQL first, so an advance payment always gets its creation time.
+alter table akonto alter column erstellt_am set default now();
+
 
 -- ---------------------------------------------------------------------------
 -- Issue 6
