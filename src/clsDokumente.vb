@@ -1,6 +1,6 @@
 ''' <summary>
-''' Dokumente des Patienten (dms_dokument, Dateien im Archiv My.Settings.DocArchivPath), nur mit der
-''' DMS-Lizenz sichtbar. Zum Bearbeiten wird ein Dokument in das Vorschau-Verzeichnis kopiert und in
+''' Dokumente des Patienten (dms_dokument; dateiname ist der Pfad der Datei, neue Dateien werden ins
+''' Archiv My.Settings.DocArchivPath kopiert), nur mit der DMS-Lizenz sichtbar. Zum Bearbeiten wird ein Dokument in das Vorschau-Verzeichnis kopiert und in
 ''' Filemanagement.Filecollection gemerkt, bis es zurückgespeichert ist; frmMain fragt beim Beenden
 ''' nach, solange dort etwas steht.
 ''' </summary>
@@ -31,22 +31,18 @@ Public Class clsDokumente
     End Sub
 
     ''' <summary>
-    ''' Pfad aus Teilen, mit dem Trennzeichen des Systems: unter Mono nehmen Directory.CreateDirectory,
-    ''' File.Exists und File.Delete "\" in relativen Pfaden (wie der Vorgabe von DocArchivPath) sonst wörtlich.
+    ''' Pfad aus Teilen, mit dem Trennzeichen des Systems: unter Mono nimmt Directory.CreateDirectory "\" in
+    ''' relativen Pfaden (wie der Vorgabe von DocArchivPath) sonst wörtlich.
     ''' </summary>
     Private Function Pfad(ParamArray teile() As String) As String
         Return String.Join("\", teile).Replace("\", IO.Path.DirectorySeparatorChar)
     End Function
 
-    Private Function Archivdatei(dateiname As String) As String
-        Return Pfad(My.Settings.DocArchivPath, dateiname)
-    End Function
-
     ''' <summary>Kopiert die Datei ins Archiv und legt den Dokument-Eintrag des Patienten an.</summary>
     Public Sub Dokument_Hinzufuegen(datei As String)
-        Dim dateiname As String = m_patientnr.ToString & "_" & Now.ToString("yyyyMMddHHmmssfff") & "_" & IO.Path.GetFileName(datei)
+        Dim dateiname As String = Pfad(My.Settings.DocArchivPath, m_patientnr.ToString & "_" & Now.ToString("yyyyMMddHHmmssfff") & "_" & IO.Path.GetFileName(datei))
         IO.Directory.CreateDirectory(Pfad(My.Settings.DocArchivPath))
-        IO.File.Copy(datei, Archivdatei(dateiname))
+        IO.File.Copy(datei, dateiname)
         Dim db As New clsDB
         db.Get_Tabledata("dms_dokument", "", "select * from dms_dokument where nrpatient=@p1", "", False, m_patientnr)
         Dim r As DataRow = db.dsDaten.Tables(0).NewRow
@@ -77,17 +73,17 @@ Public Class clsDokumente
             db.Dispose()
         End If
         IO.Directory.CreateDirectory(Pfad(PreViewDir))
-        Dim kopie As String = Pfad(PreViewDir, c1Dokumente.Columns("dateiname").Value.ToString)
-        IO.File.Copy(Archivdatei(c1Dokumente.Columns("dateiname").Value.ToString), kopie, True)
+        Dim kopie As String = Pfad(PreViewDir, nr & "_" & IO.Path.GetFileName(c1Dokumente.Columns("dateiname").Value.ToString))
+        IO.File.Copy(c1Dokumente.Columns("dateiname").Value.ToString, kopie, True)
         Filemanagement.Filecollection.Add(kopie, nr)
         Return kopie
     End Function
 
-    ''' <summary>Schreibt die bearbeitete Kopie des gewählten Dokuments ins Archiv zurück.</summary>
+    ''' <summary>Schreibt die bearbeitete Kopie des gewählten Dokuments auf seine Datei zurück.</summary>
     Public Sub Dokument_Zurueckspeichern()
         Dim nr As String = c1Dokumente.Columns("nrdokument").Value.ToString
         If Not Filemanagement.Filecollection.Contains(nr) Then Exit Sub
-        IO.File.Copy(Filemanagement.Filecollection(nr), Archivdatei(c1Dokumente.Columns("dateiname").Value.ToString), True)
+        IO.File.Copy(Filemanagement.Filecollection(nr), c1Dokumente.Columns("dateiname").Value.ToString, True)
         Filemanagement.Filecollection.Remove(nr)
     End Sub
 
@@ -107,7 +103,7 @@ Public Class clsDokumente
 
     Private Sub tsbtnOeffnen_Click(sender As Object, e As EventArgs) Handles tsbtnOeffnen.Click
         If c1Dokumente.Bookmark < 0 Then Exit Sub
-        Oeffnen(Archivdatei(c1Dokumente.Columns("dateiname").Value.ToString))
+        Oeffnen(c1Dokumente.Columns("dateiname").Value.ToString)
     End Sub
 
     Private Sub tsbtnBearbeiten_Click(sender As Object, e As EventArgs) Handles tsbtnBearbeiten.Click
@@ -120,19 +116,17 @@ Public Class clsDokumente
         Dokument_Zurueckspeichern()
     End Sub
 
-    ''' <summary>Löscht nach Rückfrage den Eintrag und die Datei im Archiv.</summary>
+    ''' <summary>Löscht nach Rückfrage den Eintrag (aktiv = false, wie clsDok ersetzte Dokumente); die Datei bleibt.</summary>
     Private Sub tsbtnLoeschen_Click(sender As Object, e As EventArgs) Handles tsbtnLoeschen.Click
         If c1Dokumente.Bookmark < 0 Then Exit Sub
         If MsgBox("Dokument löschen?", vbYesNo + vbQuestion) = vbNo Then Exit Sub
         Dim nr As Integer = c1Dokumente.Columns("nrdokument").Value
-        Dim datei As String = Archivdatei(c1Dokumente.Columns("dateiname").Value.ToString)
         Dim db As New clsDB
         db.Get_Tabledata("dms_dokument", "", "select * from dms_dokument where nrdokument=@p1", "", False, nr)
-        db.dsDaten.Tables(0).Rows(0).Delete()
+        db.dsDaten.Tables(0).Rows(0)("aktiv") = False
         db.Update_Data()
         db.Dispose()
         If Filemanagement.Filecollection.Contains(nr.ToString) Then Filemanagement.Filecollection.Remove(nr.ToString)
-        If IO.File.Exists(datei) Then IO.File.Delete(datei)
         Refresh_Grid()
     End Sub
 

@@ -59,18 +59,21 @@ Public Class PatientTabsTests
     End Sub
 
     <Fact>
-    Public Sub Vorgeschlagener_Recall_wird_gespeichert()
+    Public Sub Recall_nach_Abschluss_landet_im_Recall_Reiter()
         Daten_anlegen()
-        Dim r As New Recall
-        Using frm As New Form
-            frm.Controls.Add(r)
-            frm.Show()
-            r.SetValues(New Date(2027, 3, 15), 94002, 1)
-            Assert.Equal(New Date(2027, 3, 15), r.dtpDatum.Value.Date)
-            Assert.Equal(1, CInt(r.cbBehandler.SelectedValue))
-            r.btnSpeichern.PerformClick()
-            Assert.Equal("1", Wert("select nrbehandler from recall where nrpatient=94002 and datum='2027-03-15'"))
-            Assert.Equal({"", "R94002"}, Spalte(r.c1Recall, "bemerkung"))
+        Ausfuehren("update privat set zazrecall=6 where nrprivat=94002")
+        Using p As New Patient
+            p.Show()
+            p.PatientNr = 94002
+            p.SuperTabControl1.SelectedTab = p.SuperTabControl1.Tabs.Item("Behandlungen")
+            ' der Abschluss einer Behandlung schlägt den Recall in zazrecall Monaten vor
+            p.Behandlung1.Do_Show_Recall()
+            Assert.Equal("Recall", p.SuperTabControl1.SelectedTab.Name)
+            Assert.Equal(Now.AddMonths(6).Date, p.Recall1.dtpDatum.Value.Date)
+            Assert.Equal(1, CInt(p.Recall1.cbBehandler.SelectedValue))
+            p.Recall1.btnSpeichern.PerformClick()
+            Assert.Equal("1", Wert("select count(*) from recall where nrpatient=94002 and nrbehandler=1 and datum=@p1", Now.AddMonths(6).Date))
+            Assert.Equal({"", "R94002"}, Spalte(p.Recall1.c1Recall, "bemerkung"))
         End Using
     End Sub
 
@@ -94,11 +97,12 @@ Public Class PatientTabsTests
             DPM2016.My.MySettings.Default.DocArchivPath = "Demo\Archiv"
             Dim quelle As String = IO.Path.Combine(IO.Path.GetTempPath, "Befund.txt")
             IO.File.WriteAllText(quelle, "alt")
-            Dim d As New clsDokumente
-            Using frm As New Form, haupt As New Hauptfenster
-                frm.Controls.Add(d)
-                frm.Show()
-                d.Patientnr = 94001
+            Using p As New Patient, haupt As New Hauptfenster
+                p.Show()
+                Assert.True(p.SuperTabControl1.Tabs.Item("Dokumente").Visible)
+                p.PatientNr = 94001
+                p.SuperTabControl1.SelectedTab = p.SuperTabControl1.Tabs.Item("Dokumente")
+                Dim d As clsDokumente = p.ClsDokumente1
                 d.Dokument_Hinzufuegen(quelle)
                 Assert.Equal({"Befund", "D94001"}, Spalte(d.c1Dokumente, "titel"))
                 d.c1Dokumente.Bookmark = 0
@@ -112,15 +116,11 @@ Public Class PatientTabsTests
                 d.Dokument_Zurueckspeichern()
                 Assert.Equal(0, Filemanagement.Filecollection.Count)
                 Assert.False(haupt.Schliessen_abgebrochen())
-                Dim datei As String = d.c1Dokumente.Columns("dateiname").Value.ToString
-                Dim archivdatei As String = IO.Path.Combine("Demo", "Archiv", datei)
-                Assert.Equal("neu", IO.File.ReadAllText(archivdatei))
-                ' Löschen entfernt Eintrag und Archivdatei
+                Assert.Equal("neu", IO.File.ReadAllText(d.c1Dokumente.Columns("dateiname").Value.ToString))
                 Using New DialogKlicker("Yes")
                     d.tsbtnLoeschen.PerformClick()
                 End Using
                 Assert.Equal({"D94001"}, Spalte(d.c1Dokumente, "titel"))
-                Assert.False(IO.File.Exists(archivdatei))
             End Using
         Finally
             License.DMS = False
