@@ -41,21 +41,27 @@ Public Class PatientTabsTests
     <Fact>
     Public Sub Jeder_Reiter_zeigt_nur_seinen_Patienten()
         Daten_anlegen()
-        Dim f As New Finanzen, r As New Recall, d As New clsDokumente, k As New Krankengeschichte
-        Using frm As New Form
-            frm.Controls.AddRange({f, r, d, k})
-            frm.Show()
-            f.Patientnr = 94001 : r.Patientnr = 94001 : d.Patientnr = 94001 : k.Patientnr = 94001
-            Assert.Equal({"94001"}, Spalte(f.c1Rechnungen, "nrfaktura"))
-            Assert.Equal({"94001"}, Spalte(f.c1Zahlungen, "nrfaktura"))
-            Assert.Equal({"R94001"}, Spalte(r.c1Recall, "bemerkung"))
-            Assert.Equal({"D94001"}, Spalte(d.c1Dokumente, "titel"))
-            Assert.Equal({"K94001"}, Spalte(k.c1Journal, "eintrag"))
-            ' Spaltentitel und ausgeblendete Spalten aus spaltendaten
-            Dim spalten As DataGridViewColumnCollection = CType(f.c1Rechnungen, DataGridView).Columns
-            Assert.Equal("Rechnung", spalten("nrfaktura").HeaderText)
-            Assert.False(CType(k.c1Journal, DataGridView).Columns("id").Visible)
-        End Using
+        License.DMS = True
+        Try
+            Using p As New Patient
+                p.Show()
+                p.PatientNr = 94001
+                ' die Reiter waren beim Laden verborgen; ihre Grids binden erst beim Anzeigen (Recall ohne neues Laden)
+                p.SuperTabControl1.SelectedTab = p.SuperTabControl1.Tabs.Item("Finanzen")
+                Assert.Equal({"94001"}, Spalte(p.Finanzen1.c1Rechnungen, "nrfaktura"))
+                Assert.Equal({"94001"}, Spalte(p.Finanzen1.c1Zahlungen, "nrfaktura"))
+                p.SuperTabControl1.SelectedTab = p.SuperTabControl1.Tabs.Item("Recall")
+                Assert.Equal({"R94001"}, Spalte(p.Recall1.c1Recall, "bemerkung"))
+                Assert.Equal("Recall-Datum", CType(p.Recall1.c1Recall, DataGridView).Columns("datum").HeaderText)
+                p.SuperTabControl1.SelectedTab = p.SuperTabControl1.Tabs.Item("Dokumente")
+                Assert.Equal({"D94001"}, Spalte(p.ClsDokumente1.c1Dokumente, "titel"))
+                p.SuperTabControl1.SelectedTab = p.SuperTabControl1.Tabs.Item("Krankengeschichte")
+                Assert.Equal({"K94001"}, Spalte(p.Krankengeschichte1.c1Journal, "eintrag"))
+                Assert.False(CType(p.Krankengeschichte1.c1Journal, DataGridView).Columns("id").Visible)
+            End Using
+        Finally
+            License.DMS = False
+        End Try
     End Sub
 
     <Fact>
