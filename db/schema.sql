@@ -727,3 +727,17 @@ insert into mailtexte (nrmailtext, bezeichnung, betreff, text) values
 -- Issue 8
 -- ---------------------------------------------------------------------------
 
+-- Printer of each report, set from a printer profile (frmAuswertungen.Chenge_Profile); '' = default printer.
+alter table auswertung add column drucker varchar default '';
+
+-- Bank account(s) for the invoices (Programm-Einstellungen, tab Konto).
+create table konto (
+    nrkonto            integer primary key,
+    bezeichnung        varchar,
+    bank               varchar,
+    iban               varchar,
+    aktiv              boolean default true
+);
+insert into konto (nrkonto, bezeichnung, bank, iban, aktiv) values
+    (1, 'Praxiskonto', 'Zürcher Bank', 'CH93 0076 2011 6238 5295 7', true);
+

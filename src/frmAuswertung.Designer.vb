@@ -17,15 +17,43 @@ Partial Class frmAuswertung
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.tsbtnAnzeigen = New System.Windows.Forms.ToolStripButton()
+        Me.grdAuswertungen = New System.Windows.Forms.DataGridView()
         Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbtnAnzeigen})
+        Me.ToolStrip1.Name = "ToolStrip1"
+        '
+        'tsbtnAnzeigen
+        '
+        Me.tsbtnAnzeigen.Name = "tsbtnAnzeigen"
+        Me.tsbtnAnzeigen.Text = "Anzeigen"
+        '
+        'grdAuswertungen
+        '
+        Me.grdAuswertungen.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grdAuswertungen.AllowUserToAddRows = False
+        Me.grdAuswertungen.ReadOnly = True
+        Me.grdAuswertungen.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.grdAuswertungen.MultiSelect = False
+        Me.grdAuswertungen.Name = "grdAuswertungen"
         '
         'frmAuswertung
         '
         Me.ClientSize = New System.Drawing.Size(800, 500)
+        Me.Controls.Add(Me.grdAuswertungen)
+        Me.Controls.Add(Me.ToolStrip1)
         Me.Text = "Auswertungen"
         Me.Name = "frmAuswertung"
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnAnzeigen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents grdAuswertungen As System.Windows.Forms.DataGridView
 End Class

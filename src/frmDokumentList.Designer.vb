@@ -17,15 +17,28 @@ Partial Class frmDokumentList
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.grdDokumente = New System.Windows.Forms.DataGridView()
         Me.SuspendLayout()
+        '
+        'grdDokumente
+        '
+        Me.grdDokumente.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grdDokumente.AllowUserToAddRows = False
+        Me.grdDokumente.ReadOnly = True
+        Me.grdDokumente.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.grdDokumente.MultiSelect = False
+        Me.grdDokumente.Name = "grdDokumente"
         '
         'frmDokumentList
         '
         Me.ClientSize = New System.Drawing.Size(800, 500)
+        Me.Controls.Add(Me.grdDokumente)
         Me.Text = "Dokumente"
         Me.Name = "frmDokumentList"
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 
+    Friend WithEvents grdDokumente As System.Windows.Forms.DataGridView
 End Class

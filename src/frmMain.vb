@@ -62,7 +62,7 @@ Public Class frmMain
             If argarray(1) = "dmstest" Then
                 My.Settings.TempPath = Application.StartupPath & "\Demo\"
                 My.Settings.DocArchivPath = Application.StartupPath & "\Demo"
-                My.Settings.ConnectionString = "data source=dbserver.example;initial catalog=demo_padm;;persist security info=false;workstation id=;packet size=4096;user id=sa;password=<password>"
+                My.Settings.ConnectionString = My.Settings.DemoConnectionString
 
                 Dim dbDemo As New clsDB
                 dbDemo.Get_Spaltendata()

@@ -17,15 +17,44 @@ Partial Class frmSysadminTableSelector
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.lstTabellen = New System.Windows.Forms.ListBox()
+        Me.btnOK = New System.Windows.Forms.Button()
+        Me.btnAbbrechen = New System.Windows.Forms.Button()
         Me.SuspendLayout()
+        '
+        'lstTabellen
+        '
+        Me.lstTabellen.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lstTabellen.Name = "lstTabellen"
+        '
+        'btnOK
+        '
+        Me.btnOK.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.btnOK.Text = "OK"
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnOK.Name = "btnOK"
+        '
+        'btnAbbrechen
+        '
+        Me.btnAbbrechen.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.btnAbbrechen.Text = "Abbrechen"
+        Me.btnAbbrechen.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnAbbrechen.Name = "btnAbbrechen"
         '
         'frmSysadminTableSelector
         '
-        Me.ClientSize = New System.Drawing.Size(800, 500)
+        Me.ClientSize = New System.Drawing.Size(300, 400)
+        Me.Controls.Add(Me.lstTabellen)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.btnAbbrechen)
         Me.Text = "Tabelle wählen"
         Me.Name = "frmSysadminTableSelector"
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 
+    Friend WithEvents lstTabellen As System.Windows.Forms.ListBox
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnAbbrechen As System.Windows.Forms.Button
 End Class

@@ -22,9 +22,10 @@ Partial Class frmTexteditor
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(12, 12)
+        Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(200, 20)
         '
         'frmTexteditor
         '
@@ -33,6 +34,7 @@ Partial Class frmTexteditor
         Me.Text = "Texteditor"
         Me.Name = "frmTexteditor"
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 

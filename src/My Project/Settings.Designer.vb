@@ -70,6 +70,18 @@ Namespace My
                 Me("SoftwareType") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Host=localhost;Port=5432;Database=dpm;Username=dpm;Password=dpm")>  _
+        Public Property DemoConnectionString() As String
+            Get
+                Return CType(Me("DemoConnectionString"),String)
+            End Get
+            Set
+                Me("DemoConnectionString") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
