@@ -36,7 +36,7 @@ Partial Class dmstest
         'txtPatientnr
         '
         Me.txtPatientnr.Name = "txtPatientnr"
-        Me.txtPatientnr.Text = ""
+        Me.txtPatientnr.Size = New System.Drawing.Size(120, 25)
         '
         'ClsDokumente1
         '

@@ -37,7 +37,7 @@ Partial Class frmPrinterselect
         'txtProfil
         '
         Me.txtProfil.Name = "txtProfil"
-        Me.txtProfil.Text = ""
+        Me.txtProfil.Size = New System.Drawing.Size(120, 25)
         '
         'tsbtnSpeichern
         '
