@@ -103,11 +103,11 @@ Public Class HauptfensterTests
     <Fact>
     Public Sub Jedes_Menue_oeffnet_sein_Fenster()
         Ausfuehren("insert into benutzer (nrbenutzer, name, login, passwort, aktiv) select 98000, 'Test', '" & Environment.UserName & "', '', true where not exists (select 1 from benutzer where nrbenutzer=98000)")
-        License.DMS = True
         Dim main As New frmMain
         Try
             Using New DialogKlicker("OK")
                 main.Show()
+                License.DMS = True
                 Dim menues As New Dictionary(Of ToolStripMenuItem, Type) From {
                     {main.FirmenToolStripMenuItem, GetType(frmFirma)}, {main.RechnungenToolStripMenuItem, GetType(frmFakturierung)},
                     {main.RechnungskopienToolStripMenuItem, GetType(frmRechnungskopien)}, {main.MahnungenToolStripMenuItem, GetType(Mahnungen)},
