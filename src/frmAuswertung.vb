@@ -1,4 +1,4 @@
-''' <summary>Auswertungen: Liste der Auswertungen; die gewählte wird in frmReportView angezeigt.</summary>
+''' <summary>Auswertungen: Liste der Auswertungen; die gewählte zeigt frmReportView als Vorschau.</summary>
 Public Class frmAuswertung
 
     Private Sub frmAuswertung_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -11,9 +11,10 @@ Public Class frmAuswertung
     Private Sub tsbtnAnzeigen_Click(sender As Object, e As EventArgs) Handles tsbtnAnzeigen.Click, grdAuswertungen.CellDoubleClick
         If grdAuswertungen.CurrentRow Is Nothing Then Exit Sub
         Dim row As DataGridViewRow = grdAuswertungen.CurrentRow
-        Dim RV As New frmReportView(row.Cells("auswertungnr").Value, False, row.Cells("bezeichnung").Value.ToString, "", "", False)
-        RV.MdiParent = Me.MdiParent
+        Dim RV As New frmReportView(row.Cells("auswertungnr").Value, True, row.Cells("bezeichnung").Value.ToString, "", "", False)
         RV.Show()
+        RV.Print_Rechnung(False, False, 0, 0, 0, "")
+        RV.Close()
     End Sub
 
 End Class

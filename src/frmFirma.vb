@@ -26,6 +26,10 @@ Public Class frmFirma
     Private Sub tsbtnNeu_Click(sender As Object, e As EventArgs) Handles tsbtnNeu.Click
         Dim nr As Integer = db.Get_DBKey("firma")
         Dim row As DataRow = db.dsDaten.Tables(0).NewRow
+        For Each c As DataColumn In db.dsDaten.Tables(0).Columns
+            If c.DataType Is GetType(String) Then row(c) = ""
+            If c.DataType Is GetType(Boolean) Then row(c) = False
+        Next
         row("nrfirma") = nr
         row("aktiv") = True
         db.dsDaten.Tables(0).Rows.Add(row)
