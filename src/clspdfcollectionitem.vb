@@ -1,3 +1,4 @@
+''' <summary>Eine erzeugte oder angehängte Datei in pdfCollection mit der Rechnung, zu der sie gehört.</summary>
 Public Class clspdfcollectionitem
     Public fakturanr As Integer
     Public dateiname As String
