@@ -28,7 +28,8 @@ Public Class clspdfhelper
                 If typ = GetEmpfaengerType.FromLastFaktura Then nrfaktura = If(item.fakturanr > 0, item.fakturanr, FakturaNr)
                 If nrfaktura > 0 Then nrbehandlung = Val(db.Get_Datavalue("select nrbehandlung from faktura where nrfaktura=@p1", nrfaktura))
                 Dim ziel As String = IO.Path.GetFullPath(IO.Path.Combine(ordner, IO.Path.GetFileName(item.dateiname)))
-                IO.File.Copy(item.dateiname, ziel, True)
+                ' Im Demo-Modus sind Temp- und Archivordner derselbe Ordner (frmMain).
+                If IO.Path.GetFullPath(item.dateiname) <> ziel Then IO.File.Copy(item.dateiname, ziel, True)
                 Dim nrpatient As Integer = Val(db.Get_Datavalue("select nrpatient from behandlu where nrbehandlung=@p1", nrbehandlung))
                 db.Get_Tabledata("Dokument", "", "select * from dms_dokument where nrdokument=@p1", "", False, -1)
                 Dim r As DataRow = db.dsDaten.Tables(0).NewRow
