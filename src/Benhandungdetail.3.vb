@@ -460,7 +460,7 @@ Partial Public Class Benhandungdetail
             Save_Data()
         End If
     End Sub
-    Private Sub txtcTotal_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtcTotal_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtcTotal.TextChanged
         Try
             evh.Fire_Total_Berechnet(Behandlungsnr, CDbl(txtcTotal.Text))
         Catch
@@ -472,7 +472,7 @@ Partial Public Class Benhandungdetail
     ''' Choosing an invoice type presets its billing type from the rgtyp table. This is skipped
     ''' while loading so stored values are kept.
     ''' </summary>
-    Private Sub cbboxNRRGtyp_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbboxNRRGtyp_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxNRRGtyp.SelectedIndexChanged
         If Globals.OnLoad = True Then Exit Sub
         If OnGetData = True Then Exit Sub
         Try
@@ -488,7 +488,7 @@ Partial Public Class Benhandungdetail
     ''' <summary>
     ''' The taxpoint list is refreshed only on a user change, not while data is being loaded.
     ''' </summary>
-    Private Sub cbboxNrAbrechnungstyp_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbboxNrAbrechnungstyp_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxNrAbrechnungstyp.SelectedIndexChanged
         If Globals.OnLoad = True Then Exit Sub
         If OnGetData = True Then Exit Sub
         Update_cbboxnrtaxpunkt()

@@ -34,7 +34,7 @@ Partial Public Class Benhandungdetail
         End Try
 
     End Sub
-    Private Sub cbboxNrAnsatz_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub cbboxNrAnsatz_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cbboxNrAnsatz.SelectedIndexChanged
         ' During loading or data fetch the stored tax point value must not be overwritten by the
         ' rate default.
         If OnLoad Then
@@ -55,7 +55,7 @@ Partial Public Class Benhandungdetail
         End Try
     End Sub
 
-    Private Sub tsbtnSave_Click(sender As Object, e As EventArgs)
+    Private Sub tsbtnSave_Click(sender As Object, e As EventArgs) Handles tsbtnSave.Click
         Save_Data()
     End Sub
     Public Sub Enable_Disable_fields(Optional enable As Boolean = False)
@@ -77,7 +77,7 @@ Partial Public Class Benhandungdetail
         GrpRechnungstext.Enabled = enable
         grpEmpfaenger.Enabled = enable
     End Sub
-    Private Sub txtAnzahlRaten_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub txtAnzahlRaten_ValueChanged(sender As Object, e As EventArgs) Handles txtAnzahlraten.ValueChanged
         Recalc_Totale()
     End Sub
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs)
@@ -86,19 +86,19 @@ Partial Public Class Benhandungdetail
         RV.Close()
     End Sub
 
-    Private Sub mtxtRatenzuschlag_TextChanged(sender As Object, e As EventArgs)
+    Private Sub mtxtRatenzuschlag_TextChanged(sender As Object, e As EventArgs) Handles mtxtRatenzuschlag.TextChanged
         Recalc_Totale()
     End Sub
 
-    Private Sub mtxtRabatt_TextChanged(sender As Object, e As EventArgs)
+    Private Sub mtxtRabatt_TextChanged(sender As Object, e As EventArgs) Handles mtxtRabatt.TextChanged
         Recalc_Totale()
     End Sub
 
-    Private Sub chkRabattGesamt_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkRabattGesamt_CheckedChanged(sender As Object, e As EventArgs) Handles chkRabattGesamt.CheckedChanged
         Recalc_Totale()
     End Sub
 
-    Private Sub rbversicherung_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbversicherung_CheckedChanged(sender As Object, e As EventArgs) Handles rbversicherung.CheckedChanged
         If rbversicherung.Checked = True Then
             ' Each payer button reloads cbboxNrGarant from a fresh query. The table is copied
             ' because db.dsDaten is refilled by every later Get_Tabledata call. The button is
@@ -117,7 +117,7 @@ Partial Public Class Benhandungdetail
         End If
     End Sub
 
-    Private Sub rbfs_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbfs_CheckedChanged(sender As Object, e As EventArgs) Handles rbfs.CheckedChanged
         If rbfs.Checked = True Then
             Dim DTGarant As New DataTable
             db.Get_Tabledata("Firma", "", "Select nrfirma, " &
@@ -132,7 +132,7 @@ Partial Public Class Benhandungdetail
         End If
     End Sub
 
-    Private Sub rbiv_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbiv_CheckedChanged(sender As Object, e As EventArgs) Handles rbiv.CheckedChanged
         If rbiv.Checked = True Then
             Dim DTGarant As New DataTable
             db.Get_Tabledata("Firma", "", "Select nrfirma, " &
@@ -147,7 +147,7 @@ Partial Public Class Benhandungdetail
         End If
     End Sub
 
-    Private Sub rbdiverseFirmen_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbdiverseFirmen_CheckedChanged(sender As Object, e As EventArgs) Handles rbdiverseFirmen.CheckedChanged
         ' This handler has no Checked guard, so it also runs when the button is unchecked.
         Dim DTGarant As New DataTable
         db.Get_Tabledata("Firma", "", "Select nrfirma, " &
@@ -161,7 +161,7 @@ Partial Public Class Benhandungdetail
         rbdiverseFirmen.Checked = False
     End Sub
 
-    Private Sub rbkk_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbkk_CheckedChanged(sender As Object, e As EventArgs) Handles rbkk.CheckedChanged
         If rbkk.Checked = True Then
             Dim DTGarant As New DataTable
             db.Get_Tabledata("Firma", "", "Select nrfirma, " &
@@ -176,7 +176,7 @@ Partial Public Class Benhandungdetail
         End If
     End Sub
 
-    Private Sub rbPrivatPersonen_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbPrivatPersonen_CheckedChanged(sender As Object, e As EventArgs) Handles rbPrivatPersonen.CheckedChanged
         If rbPrivatPersonen.Checked = True Then
             ' Only active persons with a non-blank name who are flagged as guarantor or legal
             ' representative are listed. Here the value member is nrprivat, not nrfirma.
@@ -193,10 +193,10 @@ Partial Public Class Benhandungdetail
         End If
     End Sub
 
-    Private Sub ToolStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub ToolStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles ToolStrip1.ItemClicked
 
     End Sub
-    Private Sub cbboxNrGarant_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbboxNrGarant_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxNrGarant.SelectedIndexChanged
         Try
             ' A failure in the mail check must not stop loading the contact persons.
             Try
@@ -216,7 +216,7 @@ Partial Public Class Benhandungdetail
     ''' Only editable treatments, status 1 or 4, are recalculated. The record is saved before
     ''' db.Recalc_Leistungen works on it, and saved again before the totals are recomputed.
     ''' </summary>
-    Private Sub mtxtTaxpunktwert_TextChanged(sender As Object, e As EventArgs)
+    Private Sub mtxtTaxpunktwert_TextChanged(sender As Object, e As EventArgs) Handles mtxtTaxpunktwert.TextChanged
         ' Neu anpassung von Taxpunktwert
         If Not Behandlungsstatus = 1 And Not Behandlungsstatus = 4 Then
             Exit Sub
@@ -228,7 +228,7 @@ Partial Public Class Benhandungdetail
         Recalc_Totale()
     End Sub
 
-    Private Sub cbboxNrAnsatz_SelectedIndexChanged_1(sender As Object, e As EventArgs)
+    Private Sub cbboxNrAnsatz_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles cbboxNrAnsatz.SelectedIndexChanged
         ' Regression vom 26.8.21 umrechnen bei Verrechnungssatz
         If Not Behandlungsstatus = 1 And Not Behandlungsstatus = 4 Then
             Exit Sub
@@ -239,7 +239,7 @@ Partial Public Class Benhandungdetail
         Recalc_Totale()
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton1_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
 
     End Sub
 
@@ -443,7 +443,7 @@ Partial Public Class Benhandungdetail
     ''' Goes through the same Folge_Report chain as Sofortrechnung, once per report, whatever the
     ''' number of instalments.
     ''' </summary>
-    Public Sub DesignRechnungToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub DesignRechnungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DesignRechnungToolStripMenuItem.Click
         Save_Data()
         Dim AnzahlRaten As Integer = 0
         db.Get_Tabledata("Behandlu", "where nrbehandlung=" & Behandlungsnr.ToString, "", "", False, Nothing)
@@ -472,12 +472,12 @@ Partial Public Class Benhandungdetail
 
     End Sub
 
-    Public Sub VorschaRechnungToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub VorschaRechnungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VorschaRechnungToolStripMenuItem.Click
         Save_Data()
         Rg_Funktionen.Vorschau_Rechnung(Behandlungsnr.ToString)
     End Sub
 
-    Private Sub cbboxnrbehandler_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbboxnrbehandler_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxnrbehandler.SelectedIndexChanged
         ' A local clsDB is used, so the shared db and its dataset stay untouched.
         Dim db As New clsDB
         Try
@@ -495,29 +495,29 @@ Partial Public Class Benhandungdetail
         End Try
     End Sub
 
-    Private Sub cbboxrgtext_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbboxrgtext_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxrgtext.SelectedIndexChanged
         ' During loading the stored remark is kept.
         If OnLoad Then Exit Sub
         txtRechnungsbemerkung.Text = cbboxrgtext.Text
     End Sub
 
-    Private Sub btnAbschliessen_Click(sender As Object, e As EventArgs)
+    Private Sub btnAbschliessen_Click(sender As Object, e As EventArgs) Handles btnAbschliessen.Click
         evh.Fire_Behandlung_Abschliessen(Behandlungsnr, Patientnr)
     End Sub
 
-    Private Sub btnZuruecksetzen_Click(sender As Object, e As EventArgs)
+    Private Sub btnZuruecksetzen_Click(sender As Object, e As EventArgs) Handles btnZuruecksetzen.Click
         evh.Fire_Behandlung_Zurücksetzen(Behandlungsnr, Patientnr)
     End Sub
 
-    Private Sub btnDeleteUnfalldatum_Click(sender As Object, e As EventArgs)
+    Private Sub btnDeleteUnfalldatum_Click(sender As Object, e As EventArgs) Handles btnDeleteUnfalldatum.Click
         DDTUnfalldatum.Value = Nothing
     End Sub
 
-    Private Sub btnDeleteKogudatum_Click(sender As Object, e As EventArgs)
+    Private Sub btnDeleteKogudatum_Click(sender As Object, e As EventArgs) Handles btnDeleteKogudatum.Click
         DDTDatum_Kostengutsprache.Value = Nothing
     End Sub
 
-    Private Sub DDTUnfalldatum_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub DDTUnfalldatum_KeyDown(sender As Object, e As KeyEventArgs) Handles DDTUnfalldatum.KeyDown
         If e.KeyCode = Keys.Escape Then delete_date(sender)
         ' A decimal or period key moves on to the next field, like Tab.
         If e.KeyCode = Keys.Decimal Then SendKeys.SendWait("{TAB}")
@@ -528,7 +528,7 @@ Partial Public Class Benhandungdetail
         sender.value = Nothing
     End Sub
 
-    Private Sub cbboxNRRGtyp_SelectedIndexChanged_1(sender As Object, e As EventArgs)
+    Private Sub cbboxNRRGtyp_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles cbboxNRRGtyp.SelectedIndexChanged
         If OnLoad Then
             Exit Sub
         End If
@@ -581,7 +581,7 @@ Partial Public Class Benhandungdetail
         End Try
     End Sub
 
-    Private Sub cbboxNrAbrechnungstyp_SelectedIndexChanged_1(sender As Object, e As EventArgs)
+    Private Sub cbboxNrAbrechnungstyp_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles cbboxNrAbrechnungstyp.SelectedIndexChanged
         If OnLoad Then Exit Sub
         Try
             Dim db As New clsDB

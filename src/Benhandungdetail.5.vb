@@ -101,7 +101,7 @@ Partial Public Class Benhandungdetail
     End Function
 
     '********************** Event Klinikselection 
-    Private Sub cbboxNRESTyp_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cbboxNRESTyp_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbboxNRESTyp.SelectedIndexChanged
 
         ' Skipped during loading so the invoice type read from the record is not replaced by the
         ' clinic type's default.
@@ -126,7 +126,7 @@ Partial Public Class Benhandungdetail
     End Sub
 
     '****************************  ToolStrip
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Dim dbFirma As frmFirma
         Dim dbPatient As Patient
 
@@ -157,31 +157,31 @@ Partial Public Class Benhandungdetail
 
     End Sub
 
-    Private Sub tsbtnGarantAnzeigen_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub tsbtnGarantAnzeigen_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnGarantAnzeigen.Click
         ' Uses the same logic as Button1, opening either the company or the patient record.
         Button1_Click(sender, e)
     End Sub
 
 
-    Private Sub lblBehandlungsgrund_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblBehandlungsgrund_Click(sender As System.Object, e As System.EventArgs) Handles lblBehandlungsgrund.Click
 
     End Sub
 
-    Private Sub txtBehandlungsgrund_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBehandlungsgrund_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBehandlungsgrund.TextChanged
 
     End Sub
 
-    Private Sub DDTBehandlungsbeginn_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub DDTBehandlungsbeginn_Click(sender As System.Object, e As System.EventArgs) Handles DDTBehandlungsbeginn.Click
 
     End Sub
 
-    Private Sub DDTBehandlungsbeginn_Leave(sender As System.Object, e As System.EventArgs)
+    Private Sub DDTBehandlungsbeginn_Leave(sender As System.Object, e As System.EventArgs) Handles DDTBehandlungsbeginn.Leave
         ' Leaving the start date always overwrites the end date with the start date, even if an
         ' end date was already entered.
         Me.DDTBehandlungsende.Value = DDTBehandlungsbeginn.Value
     End Sub
 
-    Private Sub cbboxNrtaxpunkt_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbboxNrtaxpunkt_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxNrtaxpunkt.SelectedIndexChanged
 
         If OnLoad Then Exit Sub
         If Me.OnGetData Then Exit Sub
@@ -197,11 +197,11 @@ Partial Public Class Benhandungdetail
 
     End Sub
 
-    Private Sub txtSuchePrivat_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtSuchePrivat_TextChanged(sender As Object, e As EventArgs) Handles txtSuchePrivat.TextChanged
 
     End Sub
 
-    Private Sub txtSuchePrivat_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtSuchePrivat_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSuchePrivat.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim db As New clsDB
             Dim ADRNr As Integer
@@ -217,7 +217,7 @@ Partial Public Class Benhandungdetail
         End If
     End Sub
 
-    Private Sub txtSucheFirma_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtSucheFirma_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSucheFirma.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim db As New clsDB
             Dim ADRNr As Integer
@@ -231,7 +231,7 @@ Partial Public Class Benhandungdetail
 
     End Sub
 
-    Private Sub btnSucheFirma_Click(sender As Object, e As EventArgs)
+    Private Sub btnSucheFirma_Click(sender As Object, e As EventArgs) Handles btnSucheFirma.Click
 
         Dim db As New clsDB
         Dim ADRNr As Integer
@@ -244,7 +244,7 @@ Partial Public Class Benhandungdetail
 
     End Sub
 
-    Private Sub btnSuchePrivat_Click(sender As Object, e As EventArgs)
+    Private Sub btnSuchePrivat_Click(sender As Object, e As EventArgs) Handles btnSuchePrivat.Click
         Dim db As New clsDB
         Dim ADRNr As Integer
         ADRNr = db.Search("Patient", txtSuchePrivat.Text)

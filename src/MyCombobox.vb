@@ -1,9 +1,44 @@
-''' <summary>ComboBox, die ihre Liste aus Dataselection lädt (Table / TableAlias benennen die Tabelle).</summary>
+''' <summary>
+''' ComboBox, die ihre Liste aus Dataselection lädt (ohne Dataselection: die ganze Tabelle Table).
+''' Jede Liste wird einmal pro Programmlauf gelesen und in IntTables.Inttables unter TableAlias
+''' abgelegt und, solange es dort noch keine Tabelle dieses Namens gibt, auch unter Table (der Code
+''' liest dort z.B. "rgtyp", "estyp", "abrtyp_bh"). Geladen wird, wenn Valuemember gesetzt wird und
+''' die Box noch keine DataSource hat; eine DataSource, die der Code setzt, ersetzt die Liste.
+''' </summary>
 Public Class MyCombobox
     Inherits ComboBox
 
     Public Property Dataselection As String = ""
     Public Property Table As String = ""
     Public Property TableAlias As String = ""
+
+    Public Shadows Property Valuemember As String
+        Get
+            Return MyBase.ValueMember
+        End Get
+        Set(value As String)
+            If MyBase.DataSource Is Nothing AndAlso Not String.IsNullOrEmpty(Table) Then Liste_laden()
+            MyBase.ValueMember = value
+        End Set
+    End Property
+
+    Private Sub Liste_laden()
+        Dim name As String = If(String.IsNullOrEmpty(TableAlias), Table, TableAlias)
+        If Not IntTables.Inttables.Tables.Contains(name) Then
+            Dim db As New clsDB
+            db.Get_Tabledata(name, "", If(String.IsNullOrEmpty(Dataselection), "select * from " & Table, Dataselection), "", False, Nothing)
+            Dim liste As DataTable = db.dsDaten.Tables(0)
+            db.dsDaten.Tables.Remove(liste)
+            db.Dispose()
+            IntTables.Inttables.Tables.Add(liste)
+            If Not IntTables.Inttables.Tables.Contains(Table) Then
+                Dim kopie As DataTable = liste.Copy
+                kopie.TableName = Table
+                IntTables.Inttables.Tables.Add(kopie)
+            End If
+        End If
+        ' Eine eigene DataView je Box: Boxen auf derselben Liste wählen unabhängig voneinander.
+        MyBase.DataSource = New DataView(IntTables.Inttables.Tables(name))
+    End Sub
 
 End Class
