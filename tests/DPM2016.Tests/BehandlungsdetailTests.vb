@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Behandlungsdetail und Leistungen (Patient 96000, Behandlungen 96001–96009, Firmen 96100–96101).</summary>
+''' <summary>Behandlungsdetail und Leistungen (Patienten 49600–49601, Behandlungen 96001–96009, Firmen 96100–96101).</summary>
 Public Class BehandlungsdetailTests
 
     Public Sub New()
@@ -9,12 +9,12 @@ Public Class BehandlungsdetailTests
         Globals.OnLoad = False
         Ausfuehren("delete from leistung where nrbehandlung between 96001 and 96009; delete from zahlung where nrbehandlung between 96001 and 96009; " &
                    "delete from behandlungsdateien where nrbehandlung between 96001 and 96009; delete from behandlu where nrbehandlung between 96001 and 96009; " &
-                   "delete from privat where nrprivat between 96000 and 96002; delete from firma where nrfirma between 96100 and 96101")
-        Ausfuehren("insert into privat (nrprivat, name, vorname, strasse, plz, ort, garant) values (96000, 'Detailtest', 'Eva', 'Gasse 6', '6000', 'Luzern', false), " &
-                   "(96001, 'Garanttest', 'Max', 'Weg 1', '6000', 'Luzern', true); " &
-                   "insert into firma (nrfirma, name1, ort, vs, kk) values (96100, 'Versicherung6', 'Bern', true, false), (96101, 'Kasse6', 'Basel', false, true); " &
+                   "delete from privat where nrprivat between 49600 and 49601; delete from firma where nrfirma between 96100 and 96101")
+        Ausfuehren("insert into privat (nrprivat, name, vorname, strasse, plz, ort, garant) values (49600, 'Detailtest', 'Eva', 'Gasse 6', '6000', 'Luzern', false), " &
+                   "(49601, 'Garanttest', 'Max', 'Weg 1', '6000', 'Luzern', true); " &
+                   "insert into firma (nrfirma, name1, strasse, ort, vs, kk) values (96100, 'Versicherung6', '', 'Bern', true, false), (96101, 'Kasse6', 'Postfach', 'Basel', false, true); " &
                    "insert into behandlu (nrbehandlung, nrpatient, status, rabatt, ratenzuschlag, taxpunktwert, nrtaxpunkt, nrabrechnungstyp) values " &
-                   "(96001, 96000, 1, 10, 5, 1, 2, 1), (96002, 96000, 2, 0, 0, 1, 2, 1); " &
+                   "(96001, 49600, 1, 10, 5, 1, 2, 1), (96002, 49600, 2, 0, 0, 1, 2, 1), (96003, 49600, 1, 0, 0, 3.1, 2, 1); " &
                    "insert into leistung (nrbehandlung, sso_nummer, menge, taxpunkte, frankenprotaxpunkt, total, absolut) values " &
                    "(96001, '4010', 1, 100, 1, 100, false), (96001, '1010', 1, 50.03, 1, 50.03, false), (96001, '9010', 1, 20, 1, 20, true); " &
                    "insert into zahlung (nrbehandlung, betrag, vorauszahlung) values (96001, 30, true)")
@@ -25,7 +25,7 @@ Public Class BehandlungsdetailTests
         Dim d As New Benhandungdetail
         frm.Controls.Add(d)
         frm.Show()
-        d.Patientnr = 96000
+        d.Patientnr = 49600
         d.Behandlungsnr = nr
         Return d
     End Function
@@ -52,6 +52,139 @@ Public Class BehandlungsdetailTests
             Assert.Equal("121.05", d.txtcTotal.Text)
             Assert.Equal("5", d.txtcRatenzuschlat.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Leistung_hinzufuegen_und_entfernen_aendert_das_Total_des_Details()
+        Using frm As New Form
+            Dim d As Benhandungdetail = Detail(96003, frm)
+            Dim l As New Leistungen
+            frm.Controls.Add(l)
+            l.Behandlungnr = 96003
+            l.Behandlungsstatus = 1
+            l.Frankenwert = 3.1
+            l.Dentotar = True
+            l.TaxPunkte = Leistungen.Taxpunkttyp.Privat
+            l.refresh_leistungen()
+            l.cbboxLeistung.SelectedValue = "4010"
+            l.txtMenge.Text = "1.5"
+            l.btnHinzufuegen.PerformClick()             ' pp_privat 28 * 3.10 * 1.5 = 130.20
+            Assert.Equal("130.2", d.txtcTotal.Text)
+            Assert.Equal("28.00|130.20", Wert("select taxpunkte||'|'||total from leistung where nrbehandlung=96003 and aktiv"))
+            l.btnEntfernen.PerformClick()
+            Assert.Equal("0", d.txtcTotal.Text)
+            Assert.Equal("False", Wert("select aktiv from leistung where nrbehandlung=96003"))
+            l.Behandlungsstatus = 2
+            l.refresh_leistungen()
+            Assert.False(l.pnlEingabe.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Neuer_Taxpunktwert_rechnet_die_nicht_absoluten_Leistungen_um()
+        Using frm As New Form
+            Dim d As Benhandungdetail = Detail(96001, frm)
+            d.mtxtTaxpunktwert.Text = "2.00"
+            Assert.Equal("100.05|200.00|20.00", Wert("select string_agg(total::text, '|' order by sso_nummer) from leistung where nrbehandlung=96001"))
+            Assert.Equal("268.05", d.txtcTotal.Text)  ' 320.05 - 30 - 10 % von 220
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Speichern_nur_bei_Status_1_und_4_und_nur_aus_GRP_Gruppen()
+        Using frm As New Form
+            Dim d As Benhandungdetail = Detail(96001, frm)
+            d.txtDiagnose.Text = "Karies"
+            d.txtFallnummer.Text = "innen"
+            d.Controls.Add(New TextBox With {.Name = "txtFallnummer", .Text = "aussen"})
+            d.tsbtnSave.PerformClick()
+            Assert.Equal("Karies|innen", Wert("select diagnose||'|'||fallnummer from behandlu where nrbehandlung=96001"))
+            Dim z As Benhandungdetail = Detail(96002, frm)
+            z.txtDiagnose.Text = "nie"
+            z.Save_Data()
+            Assert.Equal("", Wert("select diagnose from behandlu where nrbehandlung=96002"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Garantenart_listet_nur_ihre_Garanten()
+        Using frm As New Form
+            Dim d As Benhandungdetail = Detail(96001, frm)
+            Dim liste = Function() CType(d.cbboxNrGarant.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToList
+            d.rbkk.Checked = True
+            Assert.Contains(96101, liste())
+            Assert.DoesNotContain(96100, liste())
+            d.rbversicherung.Checked = True
+            Assert.Contains(96100, liste())
+            Assert.DoesNotContain(96101, liste())
+            d.rbPrivatPersonen.Checked = True
+            Assert.Contains(49601, liste())
+            Assert.DoesNotContain(49600, liste())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Empfaengersuche_fuellt_die_Adresse()
+        Using frm As New Form
+            Dim d As Benhandungdetail = Detail(96001, frm)
+            d.txtSuchePrivat.Text = "Garanttest"
+            d.btnSuchePrivat.PerformClick()
+            Assert.Equal("Max Garanttest|Weg 1|6000 Luzern", d.txtEmpfaenger.Text.Replace(vbLf, "|"))
+            d.txtSucheFirma.Text = "Kasse6"
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d.txtSucheFirma, {New KeyEventArgs(Keys.Enter)})
+            Assert.Equal("Kasse6|Postfach|Basel", d.txtEmpfaenger.Text.Replace(vbLf, "|"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Datei_anfuegen_wird_gelistet_und_entfernt()
+        Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "dpm_i6_datei.txt")
+        IO.File.WriteAllText(datei, "x")
+        Using frm As New Form
+            Dim d As Benhandungdetail = Detail(96001, frm)
+            Using New DateiWaehler(datei)
+                d.ToolStripButton1.PerformClick()
+            End Using
+            Assert.Equal({datei}, d.lstdateien.Items.Cast(Of String).ToArray)
+            Assert.Equal(datei, Wert("select dateiverweis from behandlungsdateien where nrbehandlung=96001"))
+            d.lstdateien.SelectedIndex = 0
+            d.ToolStripButton3.PerformClick()
+            Assert.Equal(0, d.lstdateien.Items.Count)
+            Assert.Equal("0", Wert("select count(*) from behandlungsdateien where nrbehandlung=96001"))
+        End Using
+    End Sub
+
+End Class
+
+''' <summary>Gibt im offenen Dateidialog den Dateinamen ein und klickt Öffnen.</summary>
+Public Class DateiWaehler
+    Implements IDisposable
+
+    Private WithEvents timer As New Timer With {.Interval = 100}
+    Private ReadOnly datei As String
+
+    Public Sub New(datei As String)
+        Me.datei = datei
+        timer.Start()
+    End Sub
+
+    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If Not f.Modal Then Continue For
+            Dim box As ComboBox = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+            Dim knopf As Button = Alle(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+            If box Is Nothing OrElse knopf Is Nothing Then Continue For
+            box.Text = datei
+            knopf.PerformClick()
+        Next
+    End Sub
+
+    Private Function Alle(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
     End Sub
 
 End Class
