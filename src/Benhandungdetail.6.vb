@@ -12,4 +12,13 @@ Partial Public Class Benhandungdetail
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' The event hub outlives the control: without letting go of it, a closed detail would go on
+    ''' recalculating and saving its old values on every change of services.
+    ''' </summary>
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then evh = Nothing
+        MyBase.Dispose(disposing)
+    End Sub
+
 End Class
