@@ -747,6 +747,10 @@ alter table akonto alter column erstellt_am set default now();
 -- Issue 6
 -- ---------------------------------------------------------------------------
 
+-- Invoice type "Dentotar": choosing it presets the Dentotar report types (estyp default_bei_.._dentotar)
+-- and the standard law (Benhandungdetail cbboxNRRGtyp).
+insert into rgtyp (nrrgtyp, bezd, nrabrechnungstyp, aktiv) values (3, 'Dentotar', 1, true);
+
 
 -- ---------------------------------------------------------------------------
 -- Issue 7

@@ -583,8 +583,8 @@ Partial Public Class Benhandungdetail
 
     Private Sub cbboxNrAbrechnungstyp_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles cbboxNrAbrechnungstyp.SelectedIndexChanged
         If OnLoad Then Exit Sub
+        Dim db As New clsDB
         Try
-            Dim db As New clsDB
             db.Get_Tabledata("MitDatum", "", "Select Mit_Datum from abrtyp where Nrabrechnungstyp=" & cbboxNrAbrechnungstyp.SelectedValue, "", False, Nothing)
             ' If the billing type has no row, Rows(0) throws and the checkbox keeps its state.
             chkMitdatum.Checked = CBool(db.dsDaten.Tables(0).Rows(0)(0))

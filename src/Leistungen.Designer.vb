@@ -41,7 +41,7 @@ Partial Class Leistungen
         Me.pnlEingabe.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblLeistung, Me.cbboxLeistung, Me.lblMenge, Me.txtMenge, Me.lblDatum, Me.dtdatum, Me.lblBehandler, Me.cbboxnrbehandler, Me.lblErgänzung, Me.txtErgänzung, Me.btnHinzufuegen, Me.btnEntfernen, Me.lblTotal})
         Me.pnlEingabe.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlEingabe.Name = "pnlEingabe"
-        Me.pnlEingabe.Size = New System.Drawing.Size(800, 64)
+        Me.pnlEingabe.Size = New System.Drawing.Size(800, 66)
         '
         'lblLeistung
         '
@@ -120,17 +120,17 @@ Partial Class Leistungen
         '
         'btnHinzufuegen
         '
-        Me.btnHinzufuegen.Location = New System.Drawing.Point(710, 4)
+        Me.btnHinzufuegen.Location = New System.Drawing.Point(710, 2)
         Me.btnHinzufuegen.Name = "btnHinzufuegen"
-        Me.btnHinzufuegen.Size = New System.Drawing.Size(84, 23)
+        Me.btnHinzufuegen.Size = New System.Drawing.Size(90, 28)
         Me.btnHinzufuegen.TabIndex = 5
         Me.btnHinzufuegen.Text = "Hinzufügen"
         '
         'btnEntfernen
         '
-        Me.btnEntfernen.Location = New System.Drawing.Point(710, 32)
+        Me.btnEntfernen.Location = New System.Drawing.Point(710, 34)
         Me.btnEntfernen.Name = "btnEntfernen"
-        Me.btnEntfernen.Size = New System.Drawing.Size(84, 23)
+        Me.btnEntfernen.Size = New System.Drawing.Size(90, 28)
         Me.btnEntfernen.TabIndex = 6
         Me.btnEntfernen.Text = "Entfernen"
         '

@@ -22,6 +22,23 @@ Public Class MyCombobox
         End Set
     End Property
 
+    ''' <summary>
+    ''' Wie die Suche von .NET in einer DataView: ein Wert als Text (z.B. aus Get_Datavalue) findet
+    ''' auch die Zeile mit dieser Zahl (Mono vergleicht sonst nur mit Equals).
+    ''' </summary>
+    Public Shadows Property SelectedValue As Object
+        Get
+            Return MyBase.SelectedValue
+        End Get
+        Set(value As Object)
+            Dim liste As DataTable = If(TypeOf MyBase.DataSource Is DataView, CType(MyBase.DataSource, DataView).Table, TryCast(MyBase.DataSource, DataTable))
+            If TypeOf value Is String AndAlso liste IsNot Nothing AndAlso liste.Columns.Contains(MyBase.ValueMember) Then
+                value = Convert.ChangeType(value, liste.Columns(MyBase.ValueMember).DataType)
+            End If
+            MyBase.SelectedValue = value
+        End Set
+    End Property
+
     Private Sub Liste_laden()
         Dim name As String = If(String.IsNullOrEmpty(TableAlias), Table, TableAlias)
         If Not IntTables.Inttables.Tables.Contains(name) Then

@@ -13,8 +13,8 @@ Public Class BehandlungsdetailTests
         Ausfuehren("insert into privat (nrprivat, name, vorname, strasse, plz, ort, garant) values (49600, 'Detailtest', 'Eva', 'Gasse 6', '6000', 'Luzern', false), " &
                    "(49601, 'Garanttest', 'Max', 'Weg 1', '6000', 'Luzern', true); " &
                    "insert into firma (nrfirma, name1, strasse, ort, vs, kk) values (96100, 'Versicherung6', '', 'Bern', true, false), (96101, 'Kasse6', 'Postfach', 'Basel', false, true); " &
-                   "insert into behandlu (nrbehandlung, nrpatient, status, rabatt, ratenzuschlag, taxpunktwert, nrtaxpunkt, nrabrechnungstyp) values " &
-                   "(96001, 49600, 1, 10, 5, 1, 2, 1), (96002, 49600, 2, 0, 0, 1, 2, 1), (96003, 49600, 1, 0, 0, 3.1, 2, 1); " &
+                   "insert into behandlu (nrbehandlung, nrpatient, status, rabatt, ratenzuschlag, taxpunktwert, nrtaxpunkt, nrabrechnungstyp, nrrgtyp, nrestyp) values " &
+                   "(96001, 49600, 1, 10, 5, 1, 2, 1, 1, 1), (96002, 49600, 2, 0, 0, 1, 2, 1, 1, 1), (96003, 49600, 1, 0, 0, 3.1, 2, 1, 1, 1); " &
                    "insert into leistung (nrbehandlung, sso_nummer, menge, taxpunkte, frankenprotaxpunkt, total, absolut) values " &
                    "(96001, '4010', 1, 100, 1, 100, false), (96001, '1010', 1, 50.03, 1, 50.03, false), (96001, '9010', 1, 20, 1, 20, true); " &
                    "insert into zahlung (nrbehandlung, betrag, vorauszahlung) values (96001, 30, true)")
@@ -81,12 +81,21 @@ Public Class BehandlungsdetailTests
     End Sub
 
     <Fact>
-    Public Sub Neuer_Taxpunktwert_rechnet_die_nicht_absoluten_Leistungen_um()
+    Public Sub Neuer_Taxpunktwert_und_Rechnungstyp_rechnen_die_Leistungen_um()
         Using frm As New Form
             Dim d As Benhandungdetail = Detail(96001, frm)
+            frm.Controls.Add(New Leistungen)                ' lädt den Tarif
             d.mtxtTaxpunktwert.Text = "2.00"
             Assert.Equal("100.05|200.00|20.00", Wert("select string_agg(total::text, '|' order by sso_nummer) from leistung where nrbehandlung=96001"))
             Assert.Equal("268.05", d.txtcTotal.Text)  ' 320.05 - 30 - 10 % von 220
+            ' UV/MV/IV-Rechnung: Abrechnungstyp 2, Ansatz 3.10, Taxpunkte UV/MV/IV aus dem Tarif
+            Using New DialogKlicker("Yes")
+                d.cbboxNRRGtyp.SelectedValue = 2
+            End Using
+            Assert.Equal({2, 2, 3, 1}, {d.cbboxNrAbrechnungstyp.SelectedValue, d.cbboxNrAnsatz.SelectedValue, d.cbboxNrtaxpunkt.SelectedValue, d.cbboxNRESTyp.SelectedValue})
+            Assert.Equal("3.10", d.mtxtTaxpunktwert.Text)
+            Assert.Equal("31.00|77.50|20.00", Wert("select string_agg(total::text, '|' order by sso_nummer) from leistung where nrbehandlung=96001"))
+            Assert.True(d.chkMitdatum.Checked)
         End Using
     End Sub
 
