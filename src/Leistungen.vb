@@ -24,11 +24,7 @@ Public Class Leistungen
 
     Public Sub New()
         InitializeComponent()
-        ' Der Tarif liegt danach auch als "Dentotar" in IntTables (Benhandungdetail rechnet damit um).
-        cbboxLeistung.Dataselection = "select leistungnrneu || ' ' || bezeichnung as text, * from dentotar order by leistungnrneu"
-        cbboxLeistung.Table = "Dentotar"
-        cbboxLeistung.Displaymember = "text"
-        cbboxLeistung.Valuemember = "leistungnrneu"
+        Tarif_laden()
         cbboxnrbehandler.Dataselection = db.Get_SQL(2)
         cbboxnrbehandler.TableAlias = "Behandler_BH"
         cbboxnrbehandler.Table = "Behandler"
@@ -36,7 +32,16 @@ Public Class Leistungen
         cbboxnrbehandler.Valuemember = "nrprivat"
     End Sub
 
+    ''' <summary>Der Tarif liegt danach (wieder) als "Dentotar" in IntTables: Benhandungdetail rechnet damit um.</summary>
+    Private Sub Tarif_laden()
+        cbboxLeistung.Dataselection = "select leistungnrneu || ' ' || bezeichnung as text, * from dentotar order by leistungnrneu"
+        cbboxLeistung.Table = "Dentotar"
+        cbboxLeistung.Displaymember = "text"
+        cbboxLeistung.Valuemember = "leistungnrneu"
+    End Sub
+
     Public Sub refresh_leistungen()
+        Tarif_laden()
         db.Get_Tabledata("Leistung", "", "select * from leistung where nrbehandlung=@p1 and aktiv=true order by datum, nrleistung", "", False, Behandlungnr)
         dgLeistungen.DataSource = db.dsDaten.Tables(0)
         For Each spalte As String In {"nrleistung", "nrbehandlung", "leistungnrneu", "aktiv", "erstellt_am", "mutiert_am", "mutierer"}

@@ -2,8 +2,9 @@
 ''' ComboBox, die ihre Liste aus Dataselection lädt (ohne Dataselection: die ganze Tabelle Table).
 ''' Jede Liste wird einmal pro Programmlauf gelesen und in IntTables.Inttables unter TableAlias
 ''' abgelegt und, solange es dort noch keine Tabelle dieses Namens gibt, auch unter Table (der Code
-''' liest dort z.B. "rgtyp", "estyp", "abrtyp_bh"). Geladen wird, wenn Valuemember gesetzt wird und
-''' die Box noch keine DataSource hat; eine DataSource, die der Code setzt, ersetzt die Liste.
+''' liest dort z.B. "rgtyp", "estyp", "abrtyp_bh"). Geladen wird, wenn Valuemember gesetzt wird und die
+''' Liste dort fehlt (auch nachdem frmMain die Tabellen geleert hat); eine DataSource, die der Code
+''' setzt, ersetzt die Liste.
 ''' </summary>
 Public Class MyCombobox
     Inherits ComboBox
@@ -17,7 +18,7 @@ Public Class MyCombobox
             Return MyBase.ValueMember
         End Get
         Set(value As String)
-            If MyBase.DataSource Is Nothing AndAlso Not String.IsNullOrEmpty(Table) Then Liste_laden()
+            If Not String.IsNullOrEmpty(Table) Then Liste_laden()
             MyBase.ValueMember = value
         End Set
     End Property
@@ -44,18 +45,23 @@ Public Class MyCombobox
         If Not IntTables.Inttables.Tables.Contains(name) Then
             Dim db As New clsDB
             db.Get_Tabledata(name, "", If(String.IsNullOrEmpty(Dataselection), "select * from " & Table, Dataselection), "", False, Nothing)
-            Dim liste As DataTable = db.dsDaten.Tables(0)
-            db.dsDaten.Tables.Remove(liste)
+            Dim neu As DataTable = db.dsDaten.Tables(0)
+            db.dsDaten.Tables.Remove(neu)
             db.Dispose()
-            IntTables.Inttables.Tables.Add(liste)
+            IntTables.Inttables.Tables.Add(neu)
             If Not IntTables.Inttables.Tables.Contains(Table) Then
-                Dim kopie As DataTable = liste.Copy
+                Dim kopie As DataTable = neu.Copy
                 kopie.TableName = Table
                 IntTables.Inttables.Tables.Add(kopie)
             End If
         End If
         ' Eine eigene DataView je Box: Boxen auf derselben Liste wählen unabhängig voneinander.
-        MyBase.DataSource = New DataView(IntTables.Inttables.Tables(name))
+        ' Neu gebunden wird, wenn die Box noch keine Liste hat oder ihre Liste neu geladen wurde.
+        Dim liste As DataTable = IntTables.Inttables.Tables(name)
+        Dim ansicht As DataView = TryCast(MyBase.DataSource, DataView)
+        If MyBase.DataSource Is Nothing OrElse (ansicht IsNot Nothing AndAlso ansicht.Table IsNot liste) Then
+            MyBase.DataSource = New DataView(liste)
+        End If
     End Sub
 
 End Class

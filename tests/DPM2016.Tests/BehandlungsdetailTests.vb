@@ -84,7 +84,11 @@ Public Class BehandlungsdetailTests
     Public Sub Neuer_Taxpunktwert_und_Rechnungstyp_rechnen_die_Leistungen_um()
         Using frm As New Form
             Dim d As Benhandungdetail = Detail(96001, frm)
-            frm.Controls.Add(New Leistungen)                ' lädt den Tarif
+            Dim l As New Leistungen
+            frm.Controls.Add(l)
+            IntTables.Inttables.Tables.Clear()              ' wie frmMain, nachdem das erste Fenster offen ist
+            d.Behandlungsnr = 96001
+            l.refresh_leistungen()
             d.mtxtTaxpunktwert.Text = "2.00"
             Assert.Equal("100.05|200.00|20.00", Wert("select string_agg(total::text, '|' order by sso_nummer) from leistung where nrbehandlung=96001"))
             Assert.Equal("268.05", d.txtcTotal.Text)  ' 320.05 - 30 - 10 % von 220
