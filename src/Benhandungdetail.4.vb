@@ -224,6 +224,7 @@ Partial Public Class Benhandungdetail
         Save_Data()
         ' CDbl throws on empty or non-numeric text, and nothing here catches it.
         db.Recalc_Leistungen(Behandlungsnr, CDbl(mtxtTaxpunktwert.Text))
+        evh.Fire_Taxpunktwert_changed(Behandlungsnr, Patientnr, CDbl(mtxtTaxpunktwert.Text))
         Save_Data()
         Recalc_Totale()
     End Sub

@@ -23,20 +23,12 @@ Public Class Generic_Event_Handler
         RaiseEvent Behandlung_Abschliessen(behandlungsnummer, patient)
     End Sub
 
-    Public Sub Fire_Behandlung_changed(behandlungsnummer As Integer, patient_nr As Integer)
-        RaiseEvent Behandlung_changed(behandlungsnummer, patient_nr)
-    End Sub
-
     Public Sub Fire_Behandlung_Inserted(patient_nr As Integer, Behandlungsnummer As Integer)
         RaiseEvent Behandlung_Inserted(patient_nr, Behandlungsnummer)
     End Sub
 
     Public Sub Fire_Behandlung_Zurücksetzen(behandlungsnummer As Integer, patient As Integer)
         RaiseEvent Behandlung_Zurücksetzen(behandlungsnummer, patient)
-    End Sub
-
-    Public Sub Fire_Finanzen_Anzeigen(patient As Integer)
-        RaiseEvent Finanzen_Anzeigen(patient)
     End Sub
 
     Public Sub Fire_Leistung_Changed(Behandlungsnummer As Integer, total As Double)

@@ -1,5 +1,6 @@
 ' Stand-in for DevComponents AdvTree control (not available here): a WinForms TreeView whose Nodes and
-' SelectedNode are AdvTree Nodes; AfterNodeSelect follows TreeView.AfterSelect.
+' SelectedNode are AdvTree Nodes; AfterNodeSelect follows TreeView.AfterSelect; a right click selects the
+' node under the mouse before the context menu opens.
 Namespace DevComponents.AdvTree
 
     Public Class AdvTree
@@ -28,6 +29,11 @@ Namespace DevComponents.AdvTree
                 MyBase.SelectedNode = value
             End Set
         End Property
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If e.Button = MouseButtons.Right AndAlso GetNodeAt(e.Location) IsNot Nothing Then MyBase.SelectedNode = GetNodeAt(e.Location)
+            MyBase.OnMouseDown(e)
+        End Sub
 
         Protected Overrides Sub OnAfterSelect(e As TreeViewEventArgs)
             MyBase.OnAfterSelect(e)

@@ -1,9 +1,5 @@
 Imports System.ComponentModel
 
-' Parallel laufende Testklassen lesen My.Settings gleichzeitig zum ersten Mal; unter Mono wirft das
-' sporadisch ("Item has already been added. Key: TempPath"). Fenster gehören ohnehin in einen Thread.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>Reiter Finanzen, Recall, Dokumente und Journal des Patientenfensters (Patienten 94001/94002).</summary>
 Public Class PatientTabsTests
 

@@ -1,3 +1,7 @@
+' Parallel laufende Testklassen lesen My.Settings gleichzeitig zum ersten Mal; unter Mono wirft das
+' sporadisch ("Item has already been added. Key: TempPath"). Fenster gehören ohnehin in einen Thread.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>Hilfen für die Tests: Datenbankverbindung und das Beantworten modaler Dialoge.</summary>
 Public Module TestHilfe
 
