@@ -153,6 +153,8 @@ Public Class BehandlungsdetailTests
     Public Sub Datei_anfuegen_wird_gelistet_und_entfernt()
         Dim datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "dpm_i6_datei.txt")
         IO.File.WriteAllText(datei, "x")
+        ' Monos Dateidialog beginnt auf dem Desktop und hält mit einer Meldung an, wenn es ihn nicht gibt.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Using frm As New Form
             Dim d As Benhandungdetail = Detail(96001, frm)
             Using New DateiWaehler(datei)
