@@ -194,10 +194,6 @@ Public Class DateiWaehler
         Next
     End Sub
 
-    Private Function Alle(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
     End Sub

@@ -25,6 +25,11 @@ Public Module TestHilfe
         End Using
     End Sub
 
+    ''' <summary>Alle Steuerelemente unter c, auch in Gruppen.</summary>
+    Public Function Alle(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
+    End Function
+
 End Module
 
 ''' <summary>
@@ -46,7 +51,7 @@ Public Class DialogKlicker
     Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not f.Modal Then Continue For
-            Dim b As Button = Finde_Knopf(f)
+            Dim b As Button = Alle(f).OfType(Of Button).FirstOrDefault(Function(k) k.Text.Replace("&", "") = knopf)
             If b IsNot Nothing Then
                 Geklickt += 1
                 b.PerformClick()
@@ -54,15 +59,6 @@ Public Class DialogKlicker
             End If
         Next
     End Sub
-
-    Private Function Finde_Knopf(parent As Control) As Button
-        For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = knopf Then Return CType(c, Button)
-            Dim b As Button = Finde_Knopf(c)
-            If b IsNot Nothing Then Return b
-        Next
-        Return Nothing
-    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
