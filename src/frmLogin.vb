@@ -36,4 +36,8 @@ Public Class frmLogin
         End If
     End Sub
 
+    Private Sub frmLogin_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Me.DialogResult <> DialogResult.OK Then Me.DialogResult = DialogResult.Abort
+    End Sub
+
 End Class

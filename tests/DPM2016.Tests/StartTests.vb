@@ -71,6 +71,8 @@ Public Class StartTests
         Assert.False(Globals.LogedIn)
         Assert.True(frm.Anmelden("admin", "admin"))
         Assert.True(Globals.LogedIn)
+        AddHandler frm.Shown, Sub() frm.Close()
+        Assert.Equal(DialogResult.Abort, frm.ShowDialog())
     End Sub
 
 End Class
