@@ -3,6 +3,7 @@
 ''' und Menüpunkte eines Formulars, die ausgeblendet (unsichtbar) oder sonst gesperrt werden.
 ''' </summary>
 Public Class DPMSecurity
+    Dim Ausgeblendet As New List(Of ToolStripItem), Gesperrt As New List(Of ToolStripItem)
 
     Public Sub Set_Form_Security(frm As Form)
         If frm Is Nothing Then Exit Sub
@@ -11,8 +12,10 @@ Public Class DPMSecurity
         For Each r As DataRow In db.dsDaten.Tables(0).Rows
             For Each o As Object In Find_Objects(frm, r("objekt").ToString)
                 If r("unsichtbar") = True Then
+                    If TypeOf o Is ToolStripItem AndAlso o.Available Then Ausgeblendet.Add(o)
                     o.Visible = False
                 Else
+                    If TypeOf o Is ToolStripItem AndAlso o.Enabled Then Gesperrt.Add(o)
                     o.Enabled = False
                 End If
             Next
@@ -20,14 +23,12 @@ Public Class DPMSecurity
         db.Dispose()
     End Sub
 
-    ''' <summary>Zeigt alle Menüpunkte des Hauptmenüs wieder an und gibt sie frei.</summary>
+    ''' <summary>Zeigt die Menüpunkte wieder an und gibt sie frei, die Set_Form_Security ausgeblendet oder gesperrt hat.</summary>
     Public Sub Reset_Mainmenu(frm As Form)
-        For Each o As Object In All_Objects(frm)
-            If TypeOf o Is ToolStripItem Then
-                o.Visible = True
-                o.Enabled = True
-            End If
-        Next
+        Ausgeblendet.ForEach(Sub(o) o.Visible = True)
+        Gesperrt.ForEach(Sub(o) o.Enabled = True)
+        Ausgeblendet.Clear()
+        Gesperrt.Clear()
     End Sub
 
     ''' <summary>Namen aller Controls und Menüpunkte eines Formulars, einer pro Zeile.</summary>

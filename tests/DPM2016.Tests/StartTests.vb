@@ -17,6 +17,8 @@ Public Class StartTests
         Dim p As Patient = f.MdiChildren.OfType(Of Patient).Single
         Assert.Equal(Wert("select nrprivat from privat where nrprivat>0 order by name, vorname, ort, nrprivat limit 1"), p.PatientNr.ToString)
         Assert.Equal(DPM2016.My.MySettings.Default.SoftwareType & " - " & Globals.Databasename, f.Text)
+        Globals.sec.Reset_Mainmenu(f)
+        Assert.False(f.DokumenteToolStripMenuItem.Available)
         f.Close()
         Ausfuehren("delete from benutzer where nrbenutzer=90001")
     End Sub
