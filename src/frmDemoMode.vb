@@ -9,7 +9,7 @@ Public Class frmDemoMode
                 "Das Programm läuft im Demo-Modus und kann 30 Tage verwendet werden."
         Else
             Me.Text = text
-            lblText.Text = text & vbCrLf & vbCrLf & Productname & " " & Application.ProductVersion
+            lblText.Text = text & vbCrLf & vbCrLf & Globals.Productname & " " & Application.ProductVersion
         End If
     End Sub
 

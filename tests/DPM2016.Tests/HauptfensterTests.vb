@@ -130,6 +130,7 @@ Public Class HauptfensterTests
                 main.TestToolStripMenuItem.PerformClick()
                 main.ÜberDPMToolStripMenuItem.PerformClick()
             End Using
+            Assert.Contains(Globals.Productname, New frmDemoMode("Über DPM").lblText.Text)
             Dim offen As List(Of Type) = Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType).ToList
             Assert.Contains(GetType(frmTexteditor), offen)
             Assert.Contains(GetType(frmrtf), offen)
