@@ -52,9 +52,6 @@ Public Class frmMain
         Next
     End Sub
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If My.Settings.SoftwareType = "PADM" Then
-            TarifToolStripMenuItem.Text = "Artikel"
-        End If
         AddHandler DevComponents.DotNetBar.LocalizationKeys.LocalizeString, AddressOf LocalizeString
 
         Dim argarray As String() = System.Environment.GetCommandLineArgs
@@ -78,6 +75,9 @@ Public Class frmMain
             End If
         Catch
         End Try
+        If My.Settings.SoftwareType = "PADM" Then
+            TarifToolStripMenuItem.Text = "Artikel"
+        End If
         License.Read_LicenseFile(Application.StartupPath + "\keyfile.key")
 
         If License.DemoMode = True Then
