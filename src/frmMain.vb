@@ -590,7 +590,7 @@ Public Class frmMain
             If item = Me.Name Then
                 Select Case frm.DialogResult
                     Case Windows.Forms.DialogResult.OK
-                        result = security.List_Form_Controls(Me)
+                        result &= security.List_Form_Controls(Me)
                     Case Else
                 End Select
 
@@ -599,7 +599,7 @@ Public Class frmMain
                     If chldfrm.Name = item Then
                         Select Case frm.DialogResult
                             Case Windows.Forms.DialogResult.OK
-                                result = security.List_Form_Controls(chldfrm)
+                                result &= security.List_Form_Controls(chldfrm)
                             Case Else
                         End Select
 

@@ -126,10 +126,22 @@ Public Class HauptfensterTests
                     Assert.Equal(m.Text, CType(main.ActiveMdiChild, frmProgrammeinstellungen).TabControl1.SelectedTab.Text)
                 Next
                 main.SpaltentitelToolStripMenuItem.PerformClick()
-                main.ObjektListerToolStripMenuItem.PerformClick()
                 main.TestToolStripMenuItem.PerformClick()
                 main.ÜberDPMToolStripMenuItem.PerformClick()
             End Using
+            ' ObjektLister: das Hauptfenster und das letzte Fenster wählen; beide werden gelistet.
+            Dim wahl As New Timer With {.Interval = 100, .Enabled = True}
+            AddHandler wahl.Tick, Sub()
+                                      For Each s In Application.OpenForms.OfType(Of frmFormSelector).ToList
+                                          s.ListForms.SetSelected(0, True)
+                                          s.ListForms.SetSelected(s.ListForms.Items.Count - 1, True)
+                                          s.btnOK.PerformClick()
+                                      Next
+                                  End Sub
+            main.ObjektListerToolStripMenuItem.PerformClick()
+            wahl.Dispose()
+            Dim liste As String = Application.OpenForms.OfType(Of frmTexteditor).Single.TextBox1.Text
+            Assert.Contains("mnuMain", liste)
             Assert.Contains(Globals.Productname, New frmDemoMode("Über DPM").lblText.Text)
             Dim offen As List(Of Type) = Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType).ToList
             Assert.Contains(GetType(frmTexteditor), offen)
