@@ -20,7 +20,10 @@ Public Class frmProgrammeinstellungen
     End Sub
 
     Private Sub tsbtnSpeichern_Click(sender As Object, e As EventArgs) Handles tsbtnSpeichern.Click
-        Me.Validate()
+        For Each grd As DataGridView In {grdTarif, grdKonto, grdMailtexte, grdAllgemein}
+            grd.EndEdit()
+            BindingContext(grd.DataSource).EndCurrentEdit()
+        Next
         dbTarif.Update_Data()
         dbKonto.Update_Data()
         dbMailtexte.Update_Data()

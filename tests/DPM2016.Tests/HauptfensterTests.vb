@@ -125,6 +125,12 @@ Public Class HauptfensterTests
                     m.PerformClick()
                     Assert.Equal(m.Text, CType(main.ActiveMdiChild, frmProgrammeinstellungen).TabControl1.SelectedTab.Text)
                 Next
+                Dim pe As frmProgrammeinstellungen = main.ActiveMdiChild
+                pe.grdAllgemein.CurrentCell = pe.grdAllgemein(1, 0)
+                pe.grdAllgemein.BeginEdit(True)
+                pe.grdAllgemein.EditingControl.Text = "Vorschau-Test"
+                pe.tsbtnSpeichern.PerformClick()
+                Assert.Equal("Vorschau-Test", Wert("select bezeichnung from dms_settings where nreintrag=6"))
                 main.SpaltentitelToolStripMenuItem.PerformClick()
                 main.TestToolStripMenuItem.PerformClick()
                 main.ÜberDPMToolStripMenuItem.PerformClick()
@@ -153,6 +159,7 @@ Public Class HauptfensterTests
             main.Dispose()
             License.DMS = False
             Ausfuehren("delete from benutzer where nrbenutzer=98000")
+            Ausfuehren("update dms_settings set bezeichnung='Vorschau-Verzeichnis' where nreintrag=6")
         End Try
     End Sub
 
