@@ -37,6 +37,7 @@ Partial Class frmPrinterselect
         'txtProfil
         '
         Me.txtProfil.Name = "txtProfil"
+        Me.txtProfil.TextBox.MinimumSize = New System.Drawing.Size(120, 0)
         Me.txtProfil.Size = New System.Drawing.Size(120, 25)
         '
         'tsbtnSpeichern

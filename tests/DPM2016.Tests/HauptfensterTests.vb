@@ -88,6 +88,7 @@ Public Class HauptfensterTests
         Dim datei As String = Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig\i8profil.txt"
         Using main As New frmMain, frm As New frmPrinterselect
             frm.Show()
+            Assert.True(frm.txtProfil.Width >= 100, "Profilname nicht eingebbar")
             CType(frm.grdDrucker.DataSource, DataTable).Select("auswertungnr=100")(0)("drucker") = "Drucker I8"
             frm.Profil_Speichern("i8profil")
             Assert.Contains("i8profil.txt", main.cbboxPrinterConfig.Items.Cast(Of Object).Select(Function(i) i.ToString))
