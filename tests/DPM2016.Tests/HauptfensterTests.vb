@@ -88,6 +88,7 @@ Public Class HauptfensterTests
         Dim datei As String = Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig\i8profil.txt"
         Using main As New frmMain, frm As New frmPrinterselect
             frm.Show()
+            Assert.True(frm.txtProfil.Width >= 100, "Profilname nicht eingebbar")
             CType(frm.grdDrucker.DataSource, DataTable).Select("auswertungnr=100")(0)("drucker") = "Drucker I8"
             frm.Profil_Speichern("i8profil")
             Assert.Contains("i8profil.txt", main.cbboxPrinterConfig.Items.Cast(Of Object).Select(Function(i) i.ToString))
@@ -125,11 +126,30 @@ Public Class HauptfensterTests
                     m.PerformClick()
                     Assert.Equal(m.Text, CType(main.ActiveMdiChild, frmProgrammeinstellungen).TabControl1.SelectedTab.Text)
                 Next
+                Dim pe As frmProgrammeinstellungen = main.ActiveMdiChild
+                pe.grdAllgemein.CurrentCell = pe.grdAllgemein(1, 0)
+                pe.grdAllgemein.BeginEdit(True)
+                pe.grdAllgemein.EditingControl.Text = "Vorschau-Test"
+                pe.tsbtnSpeichern.PerformClick()
+                Assert.Equal("Vorschau-Test", Wert("select bezeichnung from dms_settings where nreintrag=6"))
                 main.SpaltentitelToolStripMenuItem.PerformClick()
-                main.ObjektListerToolStripMenuItem.PerformClick()
                 main.TestToolStripMenuItem.PerformClick()
                 main.ÜberDPMToolStripMenuItem.PerformClick()
             End Using
+            ' ObjektLister: das Hauptfenster und das letzte Fenster wählen; beide werden gelistet.
+            Dim wahl As New Timer With {.Interval = 100, .Enabled = True}
+            AddHandler wahl.Tick, Sub()
+                                      For Each s In Application.OpenForms.OfType(Of frmFormSelector).ToList
+                                          s.ListForms.SetSelected(0, True)
+                                          s.ListForms.SetSelected(s.ListForms.Items.Count - 1, True)
+                                          s.btnOK.PerformClick()
+                                      Next
+                                  End Sub
+            main.ObjektListerToolStripMenuItem.PerformClick()
+            wahl.Dispose()
+            Dim liste As String = Application.OpenForms.OfType(Of frmTexteditor).Single.TextBox1.Text
+            Assert.Contains("mnuMain", liste)
+            Assert.Contains(Globals.Productname, New frmDemoMode("Über DPM").lblText.Text)
             Dim offen As List(Of Type) = Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType).ToList
             Assert.Contains(GetType(frmTexteditor), offen)
             Assert.Contains(GetType(frmrtf), offen)
@@ -140,6 +160,7 @@ Public Class HauptfensterTests
             main.Dispose()
             License.DMS = False
             Ausfuehren("delete from benutzer where nrbenutzer=98000")
+            Ausfuehren("update dms_settings set bezeichnung='Vorschau-Verzeichnis' where nreintrag=6")
         End Try
     End Sub
 
