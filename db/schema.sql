@@ -504,7 +504,7 @@ select l.nrleistung, l.nrbehandlung, l.sso_nummer, l.leistungnrneu, l.bezeichnun
 from leistung l
 left join dentotar d on d.leistungnrneu = l.sso_nummer;
 
--- Open invoices: active, not cancelled, not fully paid. mahnstufe is the reminder due next
+-- Open invoices: active, not cancelled, not fully paid, 3rd (last) reminder not printed. mahnstufe is the reminder due next
 -- (highest printed level + 1, so 1 when none was printed); letzte_mahnstufe the highest printed.
 create view view_offene_mahnungen as
 select f.nrfaktura, f.nrhauptfaktura, f.nrbehandlung, f.nrpatient,
@@ -519,7 +519,7 @@ left join (select nrfaktura, sum(betrag) as bezahlt
            from zahlung where aktiv and status <> 9 group by nrfaktura) z on z.nrfaktura = f.nrfaktura
 left join (select nrfaktura, max(mahnstufe) as letzte_mahnstufe, max(datum) as letzte_mahnung
            from mahnung where aktiv group by nrfaktura) m on m.nrfaktura = f.nrfaktura
-where f.aktiv and f.status <> 9 and coalesce(z.bezahlt, 0) < f.betrag;
+where f.aktiv and f.status <> 9 and coalesce(z.bezahlt, 0) < f.betrag and coalesce(m.letzte_mahnstufe, 0) < 3;
 
 -- Data of the invoice / estimate / offer reports: one row per active service of a treatment,
 -- with the patient and the treatment total. The report form appends " where nrbehandlung = <n>".

@@ -115,6 +115,9 @@ Public Class RechnungTests
         Rg_Funktionen.Mahnung(Left(rgnummer, 10), 1, False, False, False, False)
         Assert.Equal("2", Wert("select mahnstufe from view_offene_mahnungen where nrfaktura=@p1", FakturaNr))
         Assert.Contains("Rechnungstest", PdfText(Datei(1)))
+        Rg_Funktionen.Mahnung(Left(rgnummer, 10), 2, False, False, False, False)
+        Rg_Funktionen.Mahnung(Left(rgnummer, 10), 3, False, False, False, False)
+        Assert.Equal("0", Wert("select count(*) from view_offene_mahnungen where nrfaktura=@p1", FakturaNr))
     End Sub
 
     <Fact>
