@@ -106,6 +106,7 @@ Public Class frmReportView
             db.dsDaten.Tables(0).Rows(0)("nrfaktura") = nr
             db.dsDaten.Tables(0).Rows(0)("mutiert_am") = Now
             db.Update_Data()
+            akonto.Rows(0).ItemArray = db.dsDaten.Tables(0).Rows(0).ItemArray
         End If
         Return nr
     End Function

@@ -153,6 +153,7 @@ Public Class RechnungTests
         End Try
         Assert.Equal("40.00", Wert("select betrag from faktura where nrbehandlung=@p1", 97106))
         Assert.Equal(FakturaNr.ToString, Wert("select nrfaktura from akonto where id=@p1", id))
+        Assert.DoesNotContain("nrfaktura: 0", PdfText(Datei(2)))
         Assert.Equal("1", Wert("select status from behandlu where nrbehandlung=@p1", 97106))
         Assert.Equal(0, (New clsFakturierung).Verrechnet(97106))
     End Sub
