@@ -4,8 +4,9 @@ Imports System.Globalization
 ''' Zahlungsdatei verarbeiten. Die Datei hat eine Zahlung je Zeile: "Referenznummer;Betrag;Datum",
 ''' z.B. "10004;150.00;15.12.2026". Die Referenznummer ist die Rechnungsnummer (faktura.nrfaktura) mit
 ''' ihrer Prüfziffer (frmMain.Pruefziffer) am Ende, der Betrag hat einen Dezimalpunkt, das Datum ist
-''' TT.MM.JJJJ. Jede Zahlung wird als zahlung-Zeile der Rechnung verbucht; Zeilen mit falscher
-''' Prüfziffer oder unbekannter Rechnung werden abgewiesen. Das Protokoll zeigt jede Zeile.
+''' TT.MM.JJJJ. Jede Zahlung wird als zahlung-Zeile der Rechnung verbucht, die einer Akonto-Rechnung als
+''' Vorauszahlung ihrer Behandlung; Zeilen mit falscher Prüfziffer oder unbekannter Rechnung werden
+''' abgewiesen. Das Protokoll zeigt jede Zeile.
 ''' </summary>
 Public Class frmZahlung
 
@@ -35,7 +36,7 @@ Public Class frmZahlung
                 lstProtokoll.Items.Add("Prüfziffer falsch, abgewiesen: " & zeile)
                 Continue For
             End If
-            db.Get_Tabledata("Faktura", "", "select nrfaktura, nrbehandlung from faktura where nrfaktura=@p1", "", False, CLng(nr))
+            db.Get_Tabledata("Faktura", "", "select nrfaktura, nrbehandlung, nrfaktura in (select nrfaktura from akonto) as vorauszahlung from faktura where nrfaktura=@p1", "", False, CLng(nr))
             If db.dsDaten.Tables(0).Rows.Count = 0 Then
                 lstProtokoll.Items.Add("Rechnung " & nr & " nicht gefunden, abgewiesen: " & zeile)
                 Continue For
@@ -45,7 +46,7 @@ Public Class frmZahlung
             row("nrbehandlung") = db.dsDaten.Tables(0).Rows(0)("nrbehandlung")
             row("betrag") = Decimal.Parse(teile(1).Trim, CultureInfo.InvariantCulture)
             row("datum") = Date.ParseExact(teile(2).Trim, "dd.MM.yyyy", CultureInfo.InvariantCulture)
-            row("vorauszahlung") = False
+            row("vorauszahlung") = db.dsDaten.Tables(0).Rows(0)("vorauszahlung")
             row("status") = 0
             row("aktiv") = True
             row("erstellt_am") = Now

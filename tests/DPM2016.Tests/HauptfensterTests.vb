@@ -66,6 +66,7 @@ Public Class HauptfensterTests
     <Fact>
     Public Sub Zahlungsdatei_bucht_gegen_die_Rechnung_und_weist_falsche_Pruefziffer_ab()
         Ausfuehren("insert into faktura (nrfaktura, nrbehandlung, nrpatient, datum, betrag, status, aktiv) values (98003, 98003, 1, '2026-12-01', 200, 0, true)")
+        Ausfuehren("insert into akonto (nrbehandlung, nrfaktura, betrag) values (98003, 98003, 200)")
         Dim datei As String = IO.Path.GetTempFileName()
         IO.File.WriteAllLines(datei, {"980032;150.00;15.12.2026", "980035;10.00;15.12.2026", "", "980041;5.00;15.12.2026"})
         Try
@@ -74,11 +75,11 @@ Public Class HauptfensterTests
                 Assert.Equal(3, frm.lstProtokoll.Items.Count)
                 Assert.Contains("Prüfziffer falsch", frm.lstProtokoll.Items(1).ToString)
             End Using
-            Assert.Equal("150.00 98003 2026-12-15", Wert("select string_agg(betrag || ' ' || nrbehandlung || ' ' || to_char(datum,'YYYY-MM-DD'), ',') from zahlung where nrfaktura=98003"))
+            Assert.Equal("150.00 98003 2026-12-15 true", Wert("select string_agg(betrag || ' ' || nrbehandlung || ' ' || to_char(datum,'YYYY-MM-DD') || ' ' || vorauszahlung, ',') from zahlung where nrfaktura=98003"))
             Assert.Equal("50.00", Wert("select betrag - bezahlt from view_offene_mahnungen where nrfaktura=98003"))
         Finally
             Ausfuehren("delete from zahlung where nrfaktura=98003")
-            Ausfuehren("delete from faktura where nrfaktura=98003")
+            Ausfuehren("delete from faktura where nrfaktura=98003; delete from akonto where nrfaktura=98003")
             IO.File.Delete(datei)
         End Try
     End Sub
