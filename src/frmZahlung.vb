@@ -5,8 +5,8 @@ Imports System.Globalization
 ''' z.B. "10004;150.00;15.12.2026". Die Referenznummer ist die Rechnungsnummer (faktura.nrfaktura) mit
 ''' ihrer Prüfziffer (frmMain.Pruefziffer) am Ende, der Betrag hat einen Dezimalpunkt, das Datum ist
 ''' TT.MM.JJJJ. Jede Zahlung wird als zahlung-Zeile der Rechnung verbucht, die einer Akonto-Rechnung als
-''' Vorauszahlung ihrer Behandlung; Zeilen mit falscher Prüfziffer oder unbekannter Rechnung werden
-''' abgewiesen. Das Protokoll zeigt jede Zeile.
+''' Vorauszahlung ihrer Behandlung; Zeilen mit falscher Prüfziffer, unbekannter Rechnung oder einem
+''' Betrag in anderer Form werden abgewiesen. Das Protokoll zeigt jede Zeile.
 ''' </summary>
 Public Class frmZahlung
 
@@ -41,10 +41,15 @@ Public Class frmZahlung
                 lstProtokoll.Items.Add("Rechnung " & nr & " nicht gefunden, abgewiesen: " & zeile)
                 Continue For
             End If
+            Dim betrag As Decimal
+            If Not Decimal.TryParse(teile(1).Trim, NumberStyles.Number And Not NumberStyles.AllowThousands, CultureInfo.InvariantCulture, betrag) Then
+                lstProtokoll.Items.Add("Betrag falsch, abgewiesen: " & zeile)
+                Continue For
+            End If
             Dim row As DataRow = zdb.dsDaten.Tables(0).NewRow
             row("nrfaktura") = db.dsDaten.Tables(0).Rows(0)("nrfaktura")
             row("nrbehandlung") = db.dsDaten.Tables(0).Rows(0)("nrbehandlung")
-            row("betrag") = Decimal.Parse(teile(1).Trim, CultureInfo.InvariantCulture)
+            row("betrag") = betrag
             row("datum") = Date.ParseExact(teile(2).Trim, "dd.MM.yyyy", CultureInfo.InvariantCulture)
             row("vorauszahlung") = db.dsDaten.Tables(0).Rows(0)("vorauszahlung")
             row("status") = 0

@@ -68,12 +68,13 @@ Public Class HauptfensterTests
         Ausfuehren("insert into faktura (nrfaktura, nrbehandlung, nrpatient, datum, betrag, status, aktiv) values (98003, 98003, 1, '2026-12-01', 200, 0, true)")
         Ausfuehren("insert into akonto (nrbehandlung, nrfaktura, betrag) values (98003, 98003, 200)")
         Dim datei As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllLines(datei, {"980032;150.00;15.12.2026", "980035;10.00;15.12.2026", "", "980041;5.00;15.12.2026"})
+        IO.File.WriteAllLines(datei, {"980032;150.00;15.12.2026", "980035;10.00;15.12.2026", "", "980041;5.00;15.12.2026", "980032;12,50;15.12.2026"})
         Try
             Using frm As New frmZahlung
                 Assert.Equal(1, frm.Zahlungsdatei_Verarbeiten(datei))
-                Assert.Equal(3, frm.lstProtokoll.Items.Count)
+                Assert.Equal(4, frm.lstProtokoll.Items.Count)
                 Assert.Contains("Prüfziffer falsch", frm.lstProtokoll.Items(1).ToString)
+                Assert.Contains("Betrag falsch", frm.lstProtokoll.Items(3).ToString)
             End Using
             Assert.Equal("150.00 98003 2026-12-15 true", Wert("select string_agg(betrag || ' ' || nrbehandlung || ' ' || to_char(datum,'YYYY-MM-DD') || ' ' || vorauszahlung, ',') from zahlung where nrfaktura=98003"))
             Assert.Equal("50.00", Wert("select betrag - bezahlt from view_offene_mahnungen where nrfaktura=98003"))
