@@ -115,6 +115,9 @@ Public Class RechnungTests
         Rg_Funktionen.Mahnung(Left(rgnummer, 10), 1, False, False, False, False)
         Assert.Equal("2", Wert("select mahnstufe from view_offene_mahnungen where nrfaktura=@p1", FakturaNr))
         Assert.Contains("Rechnungstest", PdfText(Datei(1)))
+        Rg_Funktionen.Mahnung(Left(rgnummer, 10), 2, False, False, False, False)
+        Rg_Funktionen.Mahnung(Left(rgnummer, 10), 3, False, False, False, False)
+        Assert.Equal("0", Wert("select count(*) from view_offene_mahnungen where nrfaktura=@p1", FakturaNr))
     End Sub
 
     <Fact>
@@ -150,6 +153,7 @@ Public Class RechnungTests
         End Try
         Assert.Equal("40.00", Wert("select betrag from faktura where nrbehandlung=@p1", 97106))
         Assert.Equal(FakturaNr.ToString, Wert("select nrfaktura from akonto where id=@p1", id))
+        Assert.DoesNotContain("nrfaktura: 0", PdfText(Datei(2)))
         Assert.Equal("1", Wert("select status from behandlu where nrbehandlung=@p1", 97106))
         Assert.Equal(0, (New clsFakturierung).Verrechnet(97106))
     End Sub
