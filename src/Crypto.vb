@@ -1,6 +1,3 @@
-Imports System.Security.Cryptography
-Imports System.Text
-
 ''' <summary>Verschlüsselt Texte mit AES; der Schlüssel wird aus dem Kennwort (SHA-256) gebildet.</summary>
 Public Module Crypto
 

@@ -1,5 +1,3 @@
-Imports Npgsql
-
 ''' <summary>
 ''' Programmweite Werte und Hilfsfunktionen. EVH wird beim ersten Zugriff auf das Modul erzeugt,
 ''' also bevor frmMain oder ein anderes Formular seine WithEvents-Felder daraus setzt.

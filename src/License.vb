@@ -1,6 +1,3 @@
-Imports System.Security.Cryptography
-Imports System.Text
-
 Partial Public Module Globals
 
     ''' <summary>

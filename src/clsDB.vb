@@ -1,6 +1,3 @@
-Imports Npgsql
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' Datenzugriff. Get_Tabledata füllt dsDaten mit einer Tabelle und merkt sich Adapter und
 ''' CommandBuilder, damit Update_Data Änderungen und neue Zeilen zurückschreibt;

@@ -1,5 +1,3 @@
-Imports System.Globalization
-
 ''' <summary>
 ''' Zahlungsdatei verarbeiten. Die Datei hat eine Zahlung je Zeile: "Referenznummer;Betrag;Datum",
 ''' z.B. "10004;150.00;15.12.2026". Die Referenznummer ist die Rechnungsnummer (faktura.nrfaktura) mit
