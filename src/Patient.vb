@@ -167,6 +167,10 @@ Public Class Patient
         ' Labe1.Width gibt es noch nicht beim ersten Laden => löst Fehler aus
         Me.Label1.Left = Me.Width / 2 - 8 - Me.Label1.Width / 2
     End Sub
+    ''' <summary>A closed window stops listening, so it no longer renames itself on PatName_Changed.</summary>
+    Private Sub Patient_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        evh = Nothing
+    End Sub
     Private Sub BeendenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeendenToolStripMenuItem.Click
         Me.Close()
     End Sub

@@ -77,11 +77,13 @@ Public Class PatientTests
 
     <Fact>
     Public Sub Speichern_schreibt_die_Felder_und_der_Titel_folgt_dem_Namen()
-        Using frm As New Patient
+        Using frm As New Patient, haupt As New Form With {.IsMdiContainer = True}
             frm.PatientNr = 93005
-            Using geschlossen As New Patient    ' a closed window on the same patient must neither save nor rename
-                geschlossen.PatientNr = 93005
-            End Using
+            haupt.Show()
+            Dim geschlossen As New Patient With {.MdiParent = haupt}    ' a closed window on the same patient must neither save nor rename
+            geschlossen.Show()
+            geschlossen.PatientNr = 93005
+            geschlossen.Close()
             frm.PatientDetails1.txtVorname.Text = "Neu"
             frm.PatientDetails1.ddtGEBDAT.Text = "02.03.1990"
             frm.PatientDetails1.cbboxgeschlecht.SelectedIndex = 1
