@@ -18,8 +18,8 @@ Public Class Patient
             Return Me.m_nrpatient
         End Get
         Set(ByVal value As Integer)
-            ' Every child control is loaded inside the OnLoad window. Krankengeschichte1 is left
-            ' out and is loaded only when its tab is selected.
+            ' Every child control is loaded inside the OnLoad window. Krankengeschichte1 is loaded
+            ' here only while its tab is selected; otherwise it waits until its tab is selected.
             Me.Cursor = Cursors.WaitCursor
             Globals.OnLoad = True
             m_nrpatient = value
@@ -36,6 +36,7 @@ Public Class Patient
             Me.Finanzen1.Patientnr = value
             Me.Recall1.Patientnr = value
             Me.ClsDokumente1.Patientnr = value
+            If SuperTabControl1.SelectedTab.Name = "Krankengeschichte" Or SuperTabControl1.SelectedTab.Name = "Journal" Then Me.Krankengeschichte1.Patientnr = value
 
             Globals.OnLoad = False
             Me.Cursor = Cursors.Default
@@ -311,8 +312,8 @@ Public Class Patient
 
 #Region "SuperTabControl1"
     Private Sub SuperTabControl1_SelectedTabChanged(sender As Object, e As SuperTabStripSelectedTabChangedEventArgs) Handles SuperTabControl1.SelectedTabChanged
-        ' The journal tab receives the patient number only when it is selected, which keeps its
-        ' load out of every patient switch.
+        ' The journal tab receives the patient number when it is selected, which keeps its load
+        ' out of patient switches made while another tab is shown.
         If SuperTabControl1.SelectedTab.Name = "Krankengeschichte" Or SuperTabControl1.SelectedTab.Name = "Journal" Then
             Me.Krankengeschichte1.Patientnr = Me.PatientNr
         End If

@@ -54,6 +54,8 @@ Public Class PatientTabsTests
                 p.SuperTabControl1.SelectedTab = p.SuperTabControl1.Tabs.Item("Krankengeschichte")
                 Assert.Equal({"K94001"}, Spalte(p.Krankengeschichte1.c1Journal, "eintrag"))
                 Assert.False(CType(p.Krankengeschichte1.c1Journal, DataGridView).Columns("id").Visible)
+                p.PatientNr = 94002     ' der offene Journal-Reiter folgt dem Patientenwechsel
+                Assert.Equal({"K94002"}, Spalte(p.Krankengeschichte1.c1Journal, "eintrag"))
             End Using
         Finally
             License.DMS = False
