@@ -114,10 +114,11 @@ Partial Public Class Benhandungdetail
     Sub get_ansprechpartner(key As Integer)
         Try
             Dim Dt As DataTable = New DataTable
-
-            Me.db.Get_Tabledata("FAAP", "", "Select nrfirmaap, Name from firmaap where nrfirma=" + key.ToString, "", False, Nothing)
+            ' A local clsDB, so the record being loaded in db.dsDaten stays in place.
+            Dim db As New clsDB
+            db.Get_Tabledata("FAAP", "", "Select nrfirmaap, Name from firmaap where nrfirma=" + key.ToString, "", False, Nothing)
             Me.cbboxNrAnsprechpartner.DataSource = Nothing
-            Dt = Me.db.dsDaten.Tables(0).Copy
+            Dt = db.dsDaten.Tables(0).Copy
 
             cbboxNrAnsprechpartner.DataSource = Dt
             cbboxNrAnsprechpartner.Displaymember = "Name"

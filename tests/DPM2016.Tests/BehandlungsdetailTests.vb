@@ -15,6 +15,7 @@ Public Class BehandlungsdetailTests
                    "insert into firma (nrfirma, name1, strasse, ort, vs, kk) values (96100, 'Versicherung6', '', 'Bern', true, false), (96101, 'Kasse6', 'Postfach', 'Basel', false, true); " &
                    "insert into behandlu (nrbehandlung, nrpatient, status, rabatt, ratenzuschlag, taxpunktwert, nrtaxpunkt, nrabrechnungstyp, nrrgtyp, nrestyp) values " &
                    "(96001, 49600, 1, 10, 5, 1, 2, 1, 1, 1), (96002, 49600, 2, 0, 0, 1, 2, 1, 1, 1), (96003, 49600, 1, 0, 0, 3.1, 2, 1, 1, 1); " &
+                   "insert into behandlu (nrbehandlung, nrpatient, status, nrgarant) values (96004, 49600, 1, 96100); " &
                    "insert into leistung (nrbehandlung, sso_nummer, menge, taxpunkte, frankenprotaxpunkt, total, absolut) values " &
                    "(96001, '4010', 1, 100, 1, 100, false), (96001, '1010', 1, 50.03, 1, 50.03, false), (96001, '9010', 1, 20, 1, 20, true); " &
                    "insert into zahlung (nrbehandlung, betrag, vorauszahlung) values (96001, 30, true)")
@@ -33,7 +34,8 @@ Public Class BehandlungsdetailTests
     <Fact>
     Public Sub Totale_Rabatt_Vorauszahlung_Ratenzuschlag_auf_5_Rappen()
         Using frm As New Form
-            Dim d As Benhandungdetail = Detail(96001, frm)
+            Dim d As Benhandungdetail = Detail(96004, frm)
+            d.Behandlungsnr = 96001                     ' nach einer Behandlung mit Garant
             ' 170.03 Leistungen - 30 Vorauszahlung; 10 % auf die Positionen 4/9 (120) = 128.03
             Assert.Equal("128.05", d.txtcTotal.Text)
             Assert.Equal("-12", d.txtcRabatt.Text)
