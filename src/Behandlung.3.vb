@@ -159,6 +159,8 @@ Partial Public Class Behandlung
         ' of the lowest status.
         DB.Get_Tabledata("Behandlu", " where aktiv=1 and nrpatient=" + PatientNr.ToString + " order by status, behandlungsbeginn desc", "", "", False, Nothing)
         treebehandlungen.Nodes.Clear()
+        ' A patient without entries loads no treatment, so no invoice number may stay from before.
+        Behandungdetail1.txtrgnummer.Text = ""
 
         Dim NodeBehandlungen As New DevComponents.AdvTree.Node
         Dim NodeOffen As New DevComponents.AdvTree.Node

@@ -343,7 +343,8 @@ Partial Public Class Benhandungdetail
         Try
 
             ' Status 3 shows the invoice number and date in the toolbar. Any failure here,
-            ' including no matching invoice row, hides them.
+            ' including no matching invoice row, hides them; the number is empty without invoice.
+            txtrgnummer.Text = ""
             If db.dsDaten.Tables(0).Rows(0).Item("Status") = 3 Then
 
                 lblfakturanr.Visible = True
@@ -353,7 +354,6 @@ Partial Public Class Benhandungdetail
                 ' Only the main invoice (nrfaktura = nrhauptfaktura) is read, and invoices with
                 ' status 9 are left out.
                 dp.Get_Tabledata("Faktua", "", "Select nrfaktura, datum From faktura where nrbehandlung=" & db.dsDaten.Tables(0).Rows(0).Item("nrbehandlung").ToString & " and status<>9 and nrfaktura=nrhauptfaktura", "", False, Nothing)
-                txtrgnummer.Text = ""
                 Dim d As Date = dp.dsDaten.Tables(0).Rows(0).Item(1)
                 ' Shown as "number / dd.MM.yyyy".
                 txtrgnummer.Text = dp.dsDaten.Tables(0).Rows(0).Item(0).ToString & " / " & d.ToString("dd.MM.yyyy")

@@ -1,6 +1,6 @@
 Imports DevComponents.AdvTree
 
-''' <summary>Reiter Behandlungen (Behandlung): Baum, Aktionen, Kontextmenüs, Akonto (Patienten 95001–95004).</summary>
+''' <summary>Reiter Behandlungen (Behandlung): Baum, Aktionen, Kontextmenüs, Akonto (Patienten 95001–95005).</summary>
 Public Class BehandlungTests
     Implements IDisposable
 
@@ -143,6 +143,8 @@ Public Class BehandlungTests
     <Fact>
     Public Sub Kontextmenue_gibt_die_Eintraege_je_Gruppe_frei()
         Patient_anlegen(95003, 1, 2, 3, 4, 5)
+        Patient_anlegen(95005)
+        Ausfuehren("insert into faktura (nrfaktura, nrhauptfaktura, nrbehandlung, nrpatient, datum, betrag) values (1095003300, 1095003300, 950033, 95003, '2025-03-01', 10)")
         Dim b As Behandlung = Anzeigen(95003)
         Dim m As ContextMenuStrip = b.ctxmenubehandlung
         Dim items() As ToolStripItem = {b.BehandlungabschliessenToolStripMenuItem1, b.BehandlungZurücksetzenToolStripMenuItem,
@@ -153,6 +155,7 @@ Public Class BehandlungTests
         Assert.Equal("01101", Frei(items))
         Oeffnen(b, m, 950033)
         Assert.Equal("01011", Frei(items))
+        Assert.True(b.ErsteMahnungDruckenToolStripMenuItem.Available)
         Oeffnen(b, m, 950034)
         Assert.Equal("1-001", Frei(items))
         Assert.Equal("Neuer Kostenvoranschlag", b.NeueBehandlungToolStripMenuItem1.Text)
@@ -175,6 +178,10 @@ Public Class BehandlungTests
         Assert.Equal("-110", Frei(b.ToolStripMenuItem10, b.ToolStripMenuItem17, b.ToolStripMenuItem19, b.ToolStripMenuItem18))
         Oeffnen(b, b.ctxMenuAuftragsamanagement, 950031)
         Assert.Equal("10-1", Frei(b.ToolStripMenuItem10, b.ToolStripMenuItem17, b.ToolStripMenuItem19, b.ToolStripMenuItem18))
+        Oeffnen(b, m, 950033)
+        b.PatientNr = 95005                         ' ohne Behandlungen: keine Mahnung der vorigen Rechnung
+        Oeffnen(b, m, -1)
+        Assert.False(b.ErsteMahnungDruckenToolStripMenuItem.Available)
     End Sub
 
     <Fact>
