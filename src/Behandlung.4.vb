@@ -32,8 +32,9 @@ Partial Public Class Behandlung
             ' previously selected node never carries over. The Select blocks below only disable,
             ' hide or rename items.
             NeueBehandlungToolStripMenuItem.Enabled = True
-            BehandlungAbschliessenToolStripMenuItem.Enabled = True
+            BehandlungabschliessenToolStripMenuItem1.Enabled = True
             BehandlungZurücksetzenToolStripMenuItem.Enabled = True
+            BehandlungLöschenToolStripMenuItem1.Enabled = True
             BehandlungKopierenToolStripMenuItem.Enabled = True
             SofortRechnungDruckenToolStripMenuItem.Enabled = True
             KopieErstellenToolStripMenuItem.Enabled = True

@@ -163,11 +163,13 @@ Public Class BehandlungTests
         Assert.Equal("01101", Frei(items))
         Assert.Equal("Kostenvoranschlag drucken", b.SofortRechnungDruckenToolStripMenuItem.Text)
         Assert.False(b.ErsteMahnungDruckenToolStripMenuItem.Available)
+        Oeffnen(b, m, -23)                          ' die KV-Gruppe sperrt abschliessen und löschen, nur für sich
 
         ' Option 9101 (MenuString) blendet Abschluss-Einträge nach ihrem Index aus
         MenuString = "0;5"
         Try
             Oeffnen(b, m, 950031)
+            Assert.Equal("10001", Frei(items))
             Assert.Equal("-1111-", String.Join("", b.BehandlungabschliessenToolStripMenuItem1.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) If(i.Available, "1", "-"))))
         Finally
             MenuString = ""
