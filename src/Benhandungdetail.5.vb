@@ -98,6 +98,7 @@ Partial Public Class Benhandungdetail
             End If
         Next
         dbLeistung.Update_Tabeldata()
+        Recalc_Totale()
     End Function
 
     '********************** Event Klinikselection 

@@ -101,6 +101,7 @@ Public Class BehandlungsdetailTests
             Assert.Equal({2, 2, 3, 1}, {d.cbboxNrAbrechnungstyp.SelectedValue, d.cbboxNrAnsatz.SelectedValue, d.cbboxNrtaxpunkt.SelectedValue, d.cbboxNRESTyp.SelectedValue})
             Assert.Equal("3.10", d.mtxtTaxpunktwert.Text)
             Assert.Equal("31.00|77.50|20.00", Wert("select string_agg(total::text, '|' order by sso_nummer) from leistung where nrbehandlung=96001"))
+            Assert.Equal("88.75|88.75", d.txtcTotal.Text & "|" & Wert("select total from behandlu where nrbehandlung=96001"))  ' 128.50 - 30 - 10 % von 97.50
             Assert.True(d.chkMitdatum.Checked)
         End Using
     End Sub
