@@ -222,7 +222,6 @@ Partial Public Class Benhandungdetail
             Exit Sub
         End If
         Save_Data()
-        ' CDbl throws on empty or non-numeric text, and nothing here catches it.
         db.Recalc_Leistungen(Behandlungsnr, CDbl(mtxtTaxpunktwert.Text))
         evh.Fire_Taxpunktwert_changed(Behandlungsnr, Patientnr, CDbl(mtxtTaxpunktwert.Text))
         Save_Data()

@@ -1,5 +1,6 @@
 ' Stand-in for Syncfusion DoubleTextBox (not available here): a WinForms TextBox holding a number;
-' DoubleValue reads/writes the text (current culture), ValueChanged is raised when the text changes to a number.
+' DoubleValue reads/writes the text (current culture). Like the control, it always holds a number: an empty or
+' non-numeric entry turns back into the last number; ValueChanged is raised with each change.
 Namespace Syncfusion.Windows.Forms.Tools
 
     Public Class DoubleTextBox
@@ -9,6 +10,8 @@ Namespace Syncfusion.Windows.Forms.Tools
         Public Event ValueChanged As EventHandler
 
         Public Property NumberDecimalDigits As Integer = 2
+
+        Private lastNumber As String = "0"
 
         ' Designer settings, only kept.
         Public Property BeforeTouchSize As Size
@@ -37,9 +40,14 @@ Namespace Syncfusion.Windows.Forms.Tools
         End Function
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
-            MyBase.OnTextChanged(e)
             Dim v As Double
-            If TryParse(Text, v) Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
+            If Not TryParse(Text, v) Then
+                Text = lastNumber
+                Return
+            End If
+            lastNumber = Text
+            MyBase.OnTextChanged(e)
+            RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
     End Class
 
