@@ -223,7 +223,8 @@ Partial Public Class Benhandungdetail
         End If
         Save_Data()
         db.Recalc_Leistungen(Behandlungsnr, CDbl(mtxtTaxpunktwert.Text))
-        evh.Fire_Taxpunktwert_changed(Behandlungsnr, Patientnr, CDbl(mtxtTaxpunktwert.Text))
+        ' Only a change made here: while a record loads, the services tab still holds the previous one.
+        If Not OnLoad Then evh.Fire_Taxpunktwert_changed(Behandlungsnr, Patientnr, CDbl(mtxtTaxpunktwert.Text))
         Save_Data()
         Recalc_Totale()
     End Sub

@@ -65,6 +65,12 @@ Public Class BehandlungTests
         Assert.Equal("-22:1,-23:1", Kinder(b.treebehandlungen.Nodes(1)))
         Assert.Equal(950014, CInt(b.treebehandlungen.Nodes(1).Nodes(0).Nodes(0).Tag))
         Assert.Same(b.ctxmenubehandlung, b.treebehandlungen.ContextMenuStrip)
+        ' Laden einer Behandlung mit anderem Taxpunktwert rechnet die vorige nicht um.
+        Ausfuehren("update behandlu set taxpunktwert=1 where nrbehandlung=950011; update behandlu set taxpunktwert=2 where nrbehandlung=950014; " &
+                   "insert into leistung (nrbehandlung, taxpunkte, menge, frankenprotaxpunkt, total, absolut) values (950011, 10, 1, 1, 10, false)")
+        Waehle(b, 950011)
+        Waehle(b, 950014)
+        Assert.Equal("10.00", Wert("select total from leistung where nrbehandlung=950011"))
 
         Ausfuehren("update optionen set wert='True' where nroption=40001")
         Try
