@@ -1,5 +1,3 @@
-Imports DevComponents.AdvTree
-
 ''' <summary>Reiter Behandlungen (Behandlung): Baum, Aktionen, Kontextmenüs, Akonto (Patienten 95001–95005).</summary>
 Public Class BehandlungTests
     Implements IDisposable

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>Behandlungsdetail und Leistungen (Patienten 49600–49601, Behandlungen 96001–96009, Firmen 96100–96101).</summary>
 Public Class BehandlungsdetailTests
 

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 ''' <summary>Reiter Finanzen, Recall, Dokumente und Journal des Patientenfensters (Patienten 94001/94002).</summary>
 Public Class PatientTabsTests
 

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>Patientenfenster: Blättern, neuer Patient, Suche, Speichern, VTX-Export (Patienten 93001–93009).</summary>
 Public Class PatientTests
 
