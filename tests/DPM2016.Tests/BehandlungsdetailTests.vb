@@ -158,7 +158,7 @@ Public Class BehandlungsdetailTests
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Using frm As New Form
             Dim d As Benhandungdetail = Detail(96001, frm)
-            Using New DateiWaehler(datei)
+            Using New DialogKlicker("Open", datei)
                 d.ToolStripButton1.PerformClick()
             End Using
             Assert.Equal({datei}, d.lstdateien.Items.Cast(Of String).ToArray)
@@ -168,35 +168,6 @@ Public Class BehandlungsdetailTests
             Assert.Equal(0, d.lstdateien.Items.Count)
             Assert.Equal("0", Wert("select count(*) from behandlungsdateien where nrbehandlung=96001"))
         End Using
-    End Sub
-
-End Class
-
-''' <summary>Gibt im offenen Dateidialog den Dateinamen ein und klickt Öffnen.</summary>
-Public Class DateiWaehler
-    Implements IDisposable
-
-    Private WithEvents timer As New Timer With {.Interval = 100}
-    Private ReadOnly datei As String
-
-    Public Sub New(datei As String)
-        Me.datei = datei
-        timer.Start()
-    End Sub
-
-    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not f.Modal Then Continue For
-            Dim box As ComboBox = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-            Dim knopf As Button = Alle(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
-            If box Is Nothing OrElse knopf Is Nothing Then Continue For
-            box.Text = datei
-            knopf.PerformClick()
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        timer.Dispose()
     End Sub
 
 End Class

@@ -34,17 +34,19 @@ End Module
 
 ''' <summary>
 ''' Klickt, solange es lebt, in jedem offenen modalen Dialog den Knopf mit dem Text knopf
-''' (WinForms-Timer, läuft also in der Nachrichtenschleife des Dialogs).
+''' (WinForms-Timer, läuft also in der Nachrichtenschleife des Dialogs). Mit eingabe schreibt er sie
+''' zuerst in das Eingabefeld des Dialogs (den Dateinamen im Dateidialog).
 ''' </summary>
 Public Class DialogKlicker
     Implements IDisposable
 
     Private WithEvents timer As New Timer With {.Interval = 100}
-    Private ReadOnly knopf As String
+    Private ReadOnly knopf As String, eingabe As String
     Public Geklickt As Integer
 
-    Public Sub New(knopf As String)
+    Public Sub New(knopf As String, Optional eingabe As String = Nothing)
         Me.knopf = knopf
+        Me.eingabe = eingabe
         timer.Start()
     End Sub
 
@@ -52,11 +54,15 @@ Public Class DialogKlicker
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not f.Modal Then Continue For
             Dim b As Button = Alle(f).OfType(Of Button).FirstOrDefault(Function(k) k.Text.Replace("&", "") = knopf)
-            If b IsNot Nothing Then
-                Geklickt += 1
-                b.PerformClick()
-                Exit Sub
+            If b Is Nothing Then Continue For
+            If eingabe IsNot Nothing Then
+                Dim box As ComboBox = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                If box Is Nothing Then Continue For
+                box.Text = eingabe
             End If
+            Geklickt += 1
+            b.PerformClick()
+            Exit Sub
         Next
     End Sub
 
