@@ -1,6 +1,7 @@
 ' Stand-in for Syncfusion DoubleTextBox (not available here): a WinForms TextBox holding a number;
 ' DoubleValue reads/writes the text (current culture). Like the control, it always holds a number: an empty or
-' non-numeric entry turns back into the last number; ValueChanged is raised with each change.
+' non-numeric entry turns back into the last number, selected, so that the next key typed replaces it; ValueChanged
+' is raised with each change.
 Namespace Syncfusion.Windows.Forms.Tools
 
     Public Class DoubleTextBox
@@ -43,6 +44,7 @@ Namespace Syncfusion.Windows.Forms.Tools
             Dim v As Double
             If Not TryParse(Text, v) Then
                 Text = lastNumber
+                SelectAll()
                 Return
             End If
             lastNumber = Text
