@@ -3,8 +3,6 @@ Public Class HauptfensterTests
 
     Public Sub New()
         Verbinden()
-        ' Der Testhost ist Application.StartupPath; dort erwartet das Programm die Druckerprofile.
-        IO.Directory.CreateDirectory(Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig")
     End Sub
 
     <Fact>
