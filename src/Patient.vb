@@ -100,6 +100,7 @@ Public Class Patient
             Me.tsbtnVTX.Visible = True
             Me.btnVTX.Visible = True
         End If
+        db.Dispose()
         Dim dbv = New clsDB
         If globals.Applicationtype = ApplicationTypes.Projektabrechnung Then
             SuperTabControl1.Tabs.Item("Stammdaten").Visible = False
@@ -116,8 +117,10 @@ Public Class Patient
             SuperTabControl1.Tabs.Item("Stammdaten_Firma").Visible = False
         End If
         If UCase(dbv.Get_Option("60020", True)) = "FALSE" Then
+            dbv.Dispose()
             Exit Sub
         Else
+            dbv.Dispose()
             Try
             Catch
             End Try
@@ -136,8 +139,8 @@ Public Class Patient
             Dim db As New clsDB
             Dim Ergebnis As Integer = 0
             Ergebnis = db.Search("Patient", Me.tstxtsuche.Text)
-            ' -1 means no match, and the current patient stays loaded.
-            If Not Ergebnis = -1 Then
+            ' -1 means no match, and the current patient stays loaded; so does Cancel in the save prompt.
+            If Not Ergebnis = -1 AndAlso detail_has_changes() Then
                 Me.PatientNr = Ergebnis
             End If
 
@@ -235,10 +238,10 @@ Public Class Patient
             mybranche &= db.dsDaten.Tables(0).Rows(0).Item("Vorname").ToString
             mybranche &= db.dsDaten.Tables(0).Rows(0).Item("ort").ToString
             ' Steps forward by comparing the concatenated key Name+Vorname+Ort as text, e.g.
-            ' "A"+"B"+"C" gives "ABC". The current number is excluded so the same row is not
-            ' returned again. Quotes are doubled so a name containing ' still forms a valid
-            ' literal.
-            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort>='" & mybranche.Replace("'", "''") & "' and nrprivat<>" & Me.PatientNr.ToString & " order by name, vorname, ort, nrprivat", "", False, Nothing)
+            ' "A"+"B"+"C" gives "ABC". With an equal key only a higher number follows, so
+            ' patients with the same name, first name and place are passed one after the other.
+            ' Quotes are doubled so a name containing ' still forms a valid literal.
+            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort>='" & mybranche.Replace("'", "''") & "' and (name+vorname+ort>@p1 or nrprivat>@p2) order by name, vorname, ort, nrprivat", "", False, New Object() {mybranche, Me.PatientNr})
 
             ' At the end of the list the query returns no row, Rows(0) throws, and the catch keeps
             ' the current patient.
@@ -269,8 +272,8 @@ Public Class Patient
             mybranche &= db.dsDaten.Tables(0).Rows(0).Item("ort").ToString
 
             ' Mirror of the forward step: <= with every sort column descending returns the nearest
-            ' record before the current one.
-            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort<='" & mybranche.Replace("'", "''") & "' and nrprivat<>" & Me.PatientNr.ToString & " order by name desc, vorname desc, ort desc , nrprivat desc", "", False, Nothing)
+            ' record before the current one, with an equal key only a lower number.
+            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort<='" & mybranche.Replace("'", "''") & "' and (name+vorname+ort<@p1 or nrprivat<@p2) order by name desc, vorname desc, ort desc , nrprivat desc", "", False, New Object() {mybranche, Me.PatientNr})
             Me.PatientNr = db.dsDaten.Tables(0).Rows(0).Item(0)
         Catch ex As Exception
             Me.PatientNr = Me.PatientNr
@@ -281,6 +284,9 @@ Public Class Patient
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnnew.Click
+        If detail_has_changes() = False Then
+            Exit Sub
+        End If
         Dim db As New clsDB
         Dim newkey As Integer
 
@@ -330,13 +336,11 @@ Public Class Patient
 
 
     ''' <summary>
-    ''' SelectNextTab moves relative to the current tab. Recall is reached only when it is two
-    ''' visible tabs to the right, and users can reorder tabs.
+    ''' The Recall tab is selected by name, whichever tab is shown, in every window of the patient.
     ''' </summary>
     Private Sub evh_Recall_Anzeigen(Datum As Date, patient As Integer, behandler As Integer) Handles evh.Recall_Anzeigen
         If Me.PatientNr = patient Then
-            Me.SuperTabControl1.SelectNextTab()
-            Me.SuperTabControl1.SelectNextTab()
+            Me.SuperTabControl1.SelectedTab = Me.SuperTabControl1.Tabs.Item("Recall")
             Me.Recall1.SetValues(Datum, patient, behandler)
 
         End If
@@ -357,7 +361,7 @@ Public Class Patient
         db.Get_Tabledata("Privat", "where nrprivat=" & Me.PatientNr.ToString, "", "", False, Nothing)
         ' The export is refused unless all six fields are filled, and no file is written in that
         ' case.
-        If db.dsDaten.Tables(0).Rows(0).Item("Name") = "" Or db.dsDaten.Tables(0).Rows(0).Item("Vorname") = "" Or db.dsDaten.Tables(0).Rows(0).Item("Strasse") = "" Or db.dsDaten.Tables(0).Rows(0).Item("PLZ") = "" Or db.dsDaten.Tables(0).Rows(0).Item("Ort") = "" Or db.dsDaten.Tables(0).Rows(0).Item("gebdat").ToString = "" Then
+        If db.dsDaten.Tables(0).Rows(0).Item("Name").ToString = "" Or db.dsDaten.Tables(0).Rows(0).Item("Vorname").ToString = "" Or db.dsDaten.Tables(0).Rows(0).Item("Strasse").ToString = "" Or db.dsDaten.Tables(0).Rows(0).Item("PLZ").ToString = "" Or db.dsDaten.Tables(0).Rows(0).Item("Ort").ToString = "" Or db.dsDaten.Tables(0).Rows(0).Item("gebdat").ToString = "" Then
             MsgBox("Name, Vorname, Strasse, PLZ, Ort und Geburtsdatum sind Pflichtfelder. Bitte Daten korrigieren.")
             db.Dispose()
             Exit Sub
@@ -390,13 +394,15 @@ Public Class Patient
         PrintLine(1, "ERRORLEVEL=0")
         PrintLine(1, "ERRORTEXT=0")
         FileClose(1)
+        db.Dispose()
 
         Try
 
-            ' A failing program start is ignored, and the written file is left in place.
+            ' A failing program start is reported, and the written file is left in place.
             Process.Start(befehl, datei)
 
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
