@@ -52,6 +52,8 @@ Public Class frmMain
         Next
     End Sub
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Datei › Datenbank wechseln runs this again: the handler is attached once only.
+        RemoveHandler DevComponents.DotNetBar.LocalizationKeys.LocalizeString, AddressOf LocalizeString
         AddHandler DevComponents.DotNetBar.LocalizationKeys.LocalizeString, AddressOf LocalizeString
 
         Dim argarray As String() = System.Environment.GetCommandLineArgs
@@ -393,12 +395,12 @@ Public Class frmMain
         Dim db As New clsDB
         db.Get_Tabledata("Privat", "", "", "", False, Nothing)
         For Each row As DataRow In db.dsDaten.Tables(0).Rows
-            row("Name") = Crypto.EncryptText(CStr(row("Name")), encryptkey)
-            row("Vorname") = Crypto.EncryptText(CStr(row("Vorname")), encryptkey)
-            row("Strasse") = Crypto.EncryptText(CStr(row("Strasse")), encryptkey)
-            row("PLZ") = Crypto.EncryptText(CStr(row("PLZ")), encryptkey)
-            row("Ort") = Crypto.EncryptText(CStr(row("Ort")), encryptkey)
-            row("Telp") = Crypto.EncryptText(CStr(row("Telp")), encryptkey)
+            row("Name") = Crypto.EncryptText(row("Name").ToString, encryptkey)
+            row("Vorname") = Crypto.EncryptText(row("Vorname").ToString, encryptkey)
+            row("Strasse") = Crypto.EncryptText(row("Strasse").ToString, encryptkey)
+            row("PLZ") = Crypto.EncryptText(row("PLZ").ToString, encryptkey)
+            row("Ort") = Crypto.EncryptText(row("Ort").ToString, encryptkey)
+            row("Telp") = Crypto.EncryptText(row("Telp").ToString, encryptkey)
         Next
         db.Update_Data()
     End Sub

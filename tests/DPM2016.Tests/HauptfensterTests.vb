@@ -15,7 +15,9 @@ Public Class HauptfensterTests
 
     <Fact>
     Public Sub Encrypt_aendert_die_sechs_Felder_und_laesst_den_Rest()
-        Ausfuehren("insert into privat (nrprivat, name, vorname, strasse, plz, ort, telp, mail, ahvnr) values (98001,'Krypt','Karl','Weg 1','8000','Zürich','044 1','k@example.ch','756.1')")
+        ' 98002 ohne Telefon: ein leeres Feld hält den Lauf nicht auf
+        Ausfuehren("insert into privat (nrprivat, name, vorname, strasse, plz, ort, telp, mail, ahvnr) values (98001,'Krypt','Karl','Weg 1','8000','Zürich','044 1','k@example.ch','756.1'), " &
+                   "(98002,'Krypt','Nora','Weg 2','8000','Zürich',null,null,null)")
         Ausfuehren("create table i8_privat as select * from privat")
         Try
             Using main As New frmMain
@@ -25,10 +27,11 @@ Public Class HauptfensterTests
                 Assert.NotEqual(Wert("select " & feld & " from i8_privat where nrprivat=98001"), Wert("select " & feld & " from privat where nrprivat=98001"))
             Next
             Assert.Equal("k@example.ch 756.1", Wert("select mail || ' ' || ahvnr from privat where nrprivat=98001"))
+            Assert.NotEqual("Nora", Wert("select vorname from privat where nrprivat=98002"))
         Finally
             Ausfuehren("update privat p set name=k.name, vorname=k.vorname, strasse=k.strasse, plz=k.plz, ort=k.ort, telp=k.telp from i8_privat k where k.nrprivat=p.nrprivat")
             Ausfuehren("drop table i8_privat")
-            Ausfuehren("delete from privat where nrprivat=98001")
+            Ausfuehren("delete from privat where nrprivat in (98001, 98002)")
         End Try
     End Sub
 
