@@ -485,6 +485,7 @@ create table dentotar (               -- tariff positions; points per scheme
     leistungnrneu      varchar primary key,
     bezeichnung        varchar,
     taxpunkte          numeric(12,2),
+    pp_min             numeric(12,2),
     pp_max             numeric(12,2),
     pp_privat          numeric(12,2),
     taxpunkte_uv_mv_iv numeric(12,2),
@@ -659,13 +660,13 @@ insert into rechtext (nrrechnungstext, textd) values
     (1, 'Zahlbar innert 30 Tagen netto.'),
     (2, 'Zahlbar in Raten gemäss Vereinbarung.');
 
-insert into dentotar (leistungnrneu, bezeichnung, taxpunkte, pp_max, pp_privat, taxpunkte_uv_mv_iv, rabatt) values
-    ('1010', 'Beratung, je 5 Minuten',            10.00, 12.00, 11.00, 10.00, false),
-    ('4010', 'Untersuchung',                      25.00, 30.00, 28.00, 25.00, true),
-    ('4020', 'Röntgenbild, Einzelaufnahme',       12.00, 15.00, 14.00, 12.00, true),
-    ('4100', 'Zahnsteinentfernung, je 5 Minuten', 14.00, 17.00, 16.00, 14.00, true),
-    ('4220', 'Füllung, einflächig',               55.00, 66.00, 60.00, 55.00, true),
-    ('9010', 'Material',                           5.00,  6.00,  5.50,  5.00, true);
+insert into dentotar (leistungnrneu, bezeichnung, taxpunkte, pp_min, pp_max, pp_privat, taxpunkte_uv_mv_iv, rabatt) values
+    ('1010', 'Beratung, je 5 Minuten',            10.00,  9.00, 12.00, 11.00, 10.00, false),
+    ('4010', 'Untersuchung',                      25.00, 22.00, 30.00, 28.00, 25.00, true),
+    ('4020', 'Röntgenbild, Einzelaufnahme',       12.00, 11.00, 15.00, 14.00, 12.00, true),
+    ('4100', 'Zahnsteinentfernung, je 5 Minuten', 14.00, 12.00, 17.00, 16.00, 14.00, true),
+    ('4220', 'Füllung, einflächig',               55.00, 50.00, 66.00, 60.00, 55.00, true),
+    ('9010', 'Material',                           5.00,  4.50,  6.00,  5.50,  5.00, true);
 
 insert into dms_settings (nreintrag, bezeichnung, wert) values
     (6, 'Vorschau-Verzeichnis', 'Demo/Vorschau');

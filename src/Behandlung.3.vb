@@ -13,7 +13,7 @@ Partial Public Class Behandlung
         If FormReadonly Then Return True
 
         If Me.HasChanges Then
-            Select Case MsgBox("Daten wurden verändert. Wollen Sie die Änderungen speichern", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+            Select Case MsgBox("Daten wurden verändert. Wollen Sie die Änderungen speichern", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
                     Return True
                 Case MsgBoxResult.Cancel
@@ -174,7 +174,7 @@ Partial Public Class Behandlung
             NodeBehandlungen.Text = "Projekte"
             AbschlussMitRecallAnzeigeToolStripMenuItem.Visible = False
             AbshlussOhneRecallAnzeigeToolStripMenuItem.Visible = False
-            RechnungKVEntwurfToolStripMenuItem.Text = "Rechnung/Offerte Vorschau"
+            RechungKVVorschauToolStripMenuItem.Text = "Rechnung/Offerte Vorschau"
             RechnungKVEntwurfToolStripMenuItem.Text = "Rechnung/Offerte Entwurf"
             GroupBox1.Width = 350
         Else

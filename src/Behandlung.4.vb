@@ -296,6 +296,7 @@ Partial Public Class Behandlung
         Else
             Rücksetzsdatei = "Kostenvoranschlag"
         End If
+        db.Dispose()
 
         rgquittungen = New clsFakturierung
         Select Case rgquittungen.Verrechnet(treebehandlungen.SelectedNode.Tag)
@@ -349,6 +350,7 @@ Partial Public Class Behandlung
         Dim daten As String = db.Get_Datavalue(SQLStr, nrbehandlung)
         If daten <> 0 Then
             MsgBox("Behandlung kann nicht zurückgesetzt werden, da Zahlungen vorhanden sind.", MsgBoxStyle.Exclamation)
+            db.Dispose()
             Exit Sub
         End If
         db.Get_Tabledata("Behandlu", "where nrbehandlung=" & nrbehandlung.ToString, "", "", False, Nothing)
@@ -413,8 +415,11 @@ Partial Public Class Behandlung
                 Case DialogResult.No
                     '--NIX
                 Case DialogResult.Cancel, DialogResult.Abort
+                    msg.Dispose()
+                    db.Dispose()
                     Exit Sub
             End Select
+            msg.Dispose()
 
         End If
 
@@ -470,6 +475,8 @@ Partial Public Class Behandlung
             End If
             Do_Show_Recall()
 
+        Else
+            db.Dispose()
         End If
         InAbschluss = 0
 
@@ -492,6 +499,7 @@ Partial Public Class Behandlung
         Catch ex As Exception
 
         End Try
+        p.Dispose()
 
     End Sub
     ''' <summary>

@@ -36,8 +36,8 @@ Partial Public Class Behandlung
     Private Sub ErsteMahnungDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErsteMahnungDruckenToolStripMenuItem.Click, ZweiteMahnungDruckenToolStripMenuItem.Click, LetzteMahnungDruckenToolStripMenuItem.Click
         Try
             ' The branch is chosen by the sender's Name at run time, so each Case string must
-            ' match a menu item's Name exactly. A renamed item matches no Case and does nothing,
-            ' and no error is shown because the Catch is empty.
+            ' match a menu item's Name exactly. A renamed item matches no Case and does nothing;
+            ' a failing reminder is reported.
             Select Case sender.name
                 Case "ErsteMahnungDruckenToolStripMenuItem"
                     ' The invoice number is taken as the first 10 characters of the text box. The
@@ -52,7 +52,7 @@ Partial Public Class Behandlung
                     rg_Funktionen.Mahnung(J, 3, False, False, False, False)
             End Select
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles tsamnew.Click
@@ -156,7 +156,7 @@ Partial Public Class Behandlung
                     rg_Funktionen.Mahnung(J, 3, False, False, False, False)
             End Select
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub VorschauToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles VorschauToolStripMenuItem1.Click
@@ -336,15 +336,16 @@ Partial Public Class Behandlung
             dbakonto = Nothing
 
             load_data()
+            ' Only when the dialog was confirmed: the document path from TextBox1 is stored
+            ' against the first column of the newest akonto row by erstellt_am, the row just added.
+            Dim DBa As New clsDB
+            DBa.Get_Tabledata("aktono", "", "Select top 1 * from akonto order by erstellt_am desc", "", False, Nothing)
+            Dim id As Integer
+            id = DBa.dsDaten.Tables(0).Rows(0)(0)
+            Dim clsDok As New clsDok
+            clsDok.Save_Akonto_Document(id, frmAkonto.TextBox1.Text)
         End If
-        ' This runs whether or not the dialog was confirmed. The document path from TextBox1 is
-        ' stored against the first column of the newest akonto row by erstellt_am.
-        Dim DBa As New clsDB
-        DBa.Get_Tabledata("aktono", "", "Select top 1 * from akonto order by erstellt_am desc", "", False, Nothing)
-        Dim id As Integer
-        id = DBa.dsDaten.Tables(0).Rows(0)(0)
-        Dim clsDok As New clsDok
-        clsDok.Save_Akonto_Document(id, frmAkonto.TextBox1.Text)
+        frmAkonto.Dispose()
 
     End Sub
 
@@ -399,7 +400,7 @@ Partial Public Class Behandlung
 
     Private Sub RechnungsDokumentErsetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RechnungsDokumentErsetzenToolStripMenuItem.Click
         OpenFileDialog1.Filter = "PDF-Dokumente (*.pdf)|*.pdf|Word-Dokumente (*.docx)|*.docx"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         ' An empty FileName means no file was chosen, and nothing is stored.
         If OpenFileDialog1.FileName <> "" Then

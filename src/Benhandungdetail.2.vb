@@ -172,9 +172,12 @@ Partial Public Class Benhandungdetail
     ''' <summary>
     ''' This walks every control of the panel; the key "*" matches every named control. It is called
     ''' at the end of Get_Data, after the fields are filled, so loading a record does not count as
-    ''' an edit.
+    ''' an edit. The handlers are attached at the first load only, so they do not pile up.
     ''' </summary>
     Private Sub AddChanges(ByVal Container As System.Windows.Forms.Control)
+        Static angemeldet As Boolean
+        If angemeldet Then Exit Sub
+        angemeldet = True
         Dim glist As New List(Of System.Windows.Forms.Control)
         GetControl(Me, "*", glist, False)
 
@@ -425,6 +428,7 @@ Partial Public Class Benhandungdetail
         If Applicationtype = ApplicationTypes.Projektabrechnung Then
             lblMailKommunikaton.Visible = False
         End If
+        dt.Dispose()
 
     End Sub
 

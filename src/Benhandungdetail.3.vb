@@ -44,7 +44,7 @@ Partial Public Class Benhandungdetail
                         Try
                             .Value = R.Item(C.ColumnName)
                         Catch ex As Exception
-                            .Value = DateTime.MinValue
+                            .Value = .MinDate
                         End Try
                     End With
                 End If
@@ -353,10 +353,10 @@ Partial Public Class Benhandungdetail
             Else
 
                 If R.Item("aktiv") = True Then
-                    If R.Item("SSO_Nummer").ToString.Substring(0, 1) = "4" Then
+                    If R.Item("SSO_Nummer").ToString.StartsWith("4") Then
                         c_rabattbetrag = c_rabattbetrag + R.Item("total")
                     End If
-                    If R.Item("SSO_Nummer").ToString.Substring(0, 1) = "9" Then
+                    If R.Item("SSO_Nummer").ToString.StartsWith("9") Then
                         c_rabattbetrag = c_rabattbetrag + R.Item("total")
                     End If
                     c_Behandlungstotal = c_Behandlungstotal + R.Item("Total")
@@ -407,10 +407,10 @@ Partial Public Class Benhandungdetail
                         Else
 
                             If R.Item("aktiv") = True Then
-                                If R.Item("SSO_Nummer").ToString.Substring(0, 1) = "4" Then
+                                If R.Item("SSO_Nummer").ToString.StartsWith("4") Then
                                     l_rabattbetrag = l_rabattbetrag + R.Item("total")
                                 End If
-                                If R.Item("SSO_Nummer").ToString.Substring(0, 1) = "9" Then
+                                If R.Item("SSO_Nummer").ToString.StartsWith("9") Then
                                     l_rabattbetrag = l_rabattbetrag + R.Item("total")
                                 End If
                             End If
@@ -428,9 +428,9 @@ Partial Public Class Benhandungdetail
 
 
         Catch ex As Exception
-            ' Any failure in the discount step, such as a non-numeric discount rate, sets the
-            ' total to 0 before the surcharge is added.
-            c_Behandlungstotal = 0
+            ' Any failure in the discount step, such as a non-numeric discount rate, leaves the
+            ' total without discount before the surcharge is added.
+            txtcRabatt.Text = "0"
         End Try
 
 

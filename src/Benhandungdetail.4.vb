@@ -409,8 +409,9 @@ Partial Public Class Benhandungdetail
                         pdfCollection.Clear()
 
                         For Each dro As DataRow In dbDateien.dsDaten.Tables(0).Rows
-                            Dim dateiname As String = dro("Dateiverweis")
-                            pdfCollection.Add(New clspdfcollectionitem(tem.fakturanr, dateiname))
+                            Dim dateiname As String = dro("Dateiverweis").ToString
+                            ' Rows without a file name are left out.
+                            If Not dateiname = "" Then pdfCollection.Add(New clspdfcollectionitem(tem.fakturanr, dateiname))
 
                         Next
                         For j As Integer = 1 To col.Count
@@ -425,6 +426,8 @@ Partial Public Class Benhandungdetail
         End If
         ' The akonto flag applies to one run only.
         akontobuchung = False
+        ' Declined: nothing is archived, opened or mailed.
+        If xx <> MsgBoxResult.Yes Then Exit Sub
         Dim n As New clspdfhelper
         ' A cost estimate is archived by treatment number. An invoice is archived from the last
         ' faktura.

@@ -61,7 +61,7 @@ Partial Public Class Benhandungdetail
                         If drLeistung("Absolut") = 0 Then
                             Select Case enumtaxpunkt
                                 Case Is = Taxpunkttyp.Minmal
-                                    drLeistung("taxpunkte") = drDT("pp_max")
+                                    drLeistung("taxpunkte") = drDT("pp_min")
                                     drLeistung("Mutiert_am") = Now
                                     drLeistung("Mutierer") = Globals.ActUser
                                     ' The price per point is taken from the text box as it reads

@@ -77,7 +77,7 @@ Public Class Leistungen
         Dim spalte As String = "taxpunkte"
         If Dentotar Then
             Select Case TaxPunkte
-                Case Taxpunkttyp.Minmal : spalte = "pp_max"
+                Case Taxpunkttyp.Minmal : spalte = "pp_min"
                 Case Taxpunkttyp.Privat : spalte = "pp_privat"
                 Case Taxpunkttyp.Suva, Taxpunkttyp.Dentotar : spalte = "taxpunkte_uv_mv_iv"
             End Select

@@ -191,7 +191,7 @@ Public Class BehandlungTests
     End Sub
 
     <Fact>
-    Public Sub Akonto_Total_zaehlt_nur_aktive_verrechnete_und_Dokument_wird_ersetzt()
+    Public Sub Akonto_Total_zaehlt_nur_aktive_verrechnete_Abbrechen_speichert_nichts_und_Dokument_wird_ersetzt()
         Patient_anlegen(95004, 1)
         Ausfuehren("insert into akonto (nrbehandlung, nrfaktura, betrag, aktiv, erstellt_am) values " &
                    "(950041, 95004, 100, true, '2025-01-01'), (950041, 0, 50, true, '2025-01-02'), (950041, 95005, 30, false, '2025-01-03')")
@@ -203,6 +203,12 @@ Public Class BehandlungTests
         End Using
         Assert.Equal("4", Wert("select count(*) from akonto where nrbehandlung=950041"))
         Assert.Equal((100.0).ToString("F2"), b.ToolStripLabel1.Text)
+        ' Dokument gewählt, dann abgebrochen: keine Zeile und kein Dokument
+        Using New DialogKlicker("Abbrechen", "/tmp/akonto_abgebrochen.pdf")
+            b.ToolStripButton3.PerformClick()
+        End Using
+        Assert.Equal("4", Wert("select count(*) from akonto where nrbehandlung=950041"))
+        Assert.Equal("0", Wert("select count(*) from dms_dokument where dateiname='/tmp/akonto_abgebrochen.pdf'"))
 
         Dim id As Integer = CInt(Wert("select id from akonto where nrbehandlung=950041 and betrag=100"))
         Dim dok As New clsDok
@@ -211,6 +217,14 @@ Public Class BehandlungTests
         dok.Save_Akonto_Document(id, "")
         Assert.Equal("/tmp/akonto_b.pdf", dok.Get_Aktono_Dokument(id))
         Assert.Equal("", dok.Get_Aktono_Dokument(-1))
+        ' Ersetzen: der Dateidialog abgebrochen, nach einer früheren Wahl, lässt das Dokument
+        b.c1akonto.Bookmark = b.c1akonto.DataSource.Rows.IndexOf(b.c1akonto.DataSource.Select("id=" & id)(0))
+        b.OpenFileDialog1.FileName = "/tmp/akonto_frueher.pdf"
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Using New DialogKlicker("Cancel")
+            b.RechnungsDokumentErsetzenToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("/tmp/akonto_b.pdf", dok.Get_Aktono_Dokument(id))
     End Sub
 
 End Class

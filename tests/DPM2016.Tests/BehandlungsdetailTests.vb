@@ -32,7 +32,11 @@ Public Class BehandlungsdetailTests
     <Fact>
     Public Sub Totale_Rabatt_Vorauszahlung_Ratenzuschlag_auf_5_Rappen()
         Using frm As New Form
-            Dim d As Benhandungdetail = Detail(96004, frm)
+            ' eine Leistung ohne SSO-Nummer zählt mit, ohne Rabatt
+            Ausfuehren("insert into leistung (nrbehandlung, menge, taxpunkte, frankenprotaxpunkt, total, absolut) values (96003, 1, 10, 3.1, 31, false)")
+            Dim d As Benhandungdetail = Detail(96003, frm)
+            Assert.Equal("31", d.txtcTotal.Text)
+            d.Behandlungsnr = 96004
             d.Behandlungsnr = 96001                     ' nach einer Behandlung mit Garant
             ' 170.03 Leistungen - 30 Vorauszahlung; 10 % auf die Positionen 4/9 (120) = 128.03
             Assert.Equal("128.05", d.txtcTotal.Text)
@@ -101,6 +105,11 @@ Public Class BehandlungsdetailTests
             Assert.Equal("31.00|77.50|20.00", Wert("select string_agg(total::text, '|' order by sso_nummer) from leistung where nrbehandlung=96001"))
             Assert.Equal("88.75|88.75", d.txtcTotal.Text & "|" & Wert("select total from behandlu where nrbehandlung=96001"))  ' 128.50 - 30 - 10 % von 97.50
             Assert.True(d.chkMitdatum.Checked)
+            ' Minimal-Taxpunkte (pp_min): 9 und 22 Punkte zu 3.10
+            Using New DialogKlicker("Yes")
+                d.cbboxNrtaxpunkt.SelectedValue = 1
+            End Using
+            Assert.Equal("27.90|68.20|20.00", Wert("select string_agg(total::text, '|' order by sso_nummer) from leistung where nrbehandlung=96001"))
         End Using
     End Sub
 

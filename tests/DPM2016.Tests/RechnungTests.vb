@@ -136,6 +136,33 @@ Public Class RechnungTests
     End Sub
 
     <Fact>
+    Public Sub Sofortrechnung_abgelehnt_verschickt_nichts_und_Datei_ohne_Verweis_laesst_die_Rechnung_im_Entwurf()
+        Anlegen(97107, 2)
+        Wert("delete from behandlungsdateien where nrbehandlung=@p1; insert into behandlungsdateien (nrbehandlung, dateiverweis) values (@p1, null)", 97107)
+        Dim ordner As String = IO.Path.GetFullPath(DPM2016.My.MySettings.Default.TempPath.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        IO.Directory.CreateDirectory(ordner)
+        For Each alt As String In IO.Directory.GetFiles(ordner, "Mail_97107_*.eml")
+            IO.File.Delete(alt)
+        Next
+        Using frm As New Form
+            Dim d As New Benhandungdetail
+            frm.Controls.Add(d)
+            frm.Show()
+            d.Patientnr = 97107
+            d.Behandlungsnr = 97107
+            Using New DialogKlicker("No")
+                d.Sofortrechnung(True, True, 1)
+            End Using
+            Assert.Empty(IO.Directory.GetFiles(ordner, "Mail_97107_*.eml"))
+            Using New DialogKlicker("Yes")
+                d.Sofortrechnung(True, True, 1)
+            End Using
+        End Using
+        Assert.Equal("1", Wert("select count(*) from faktura where nrbehandlung=@p1", 97107))
+        Assert.Contains("Content-Disposition: attachment", IO.File.ReadAllText(IO.Directory.GetFiles(ordner, "Mail_97107_*.eml").Single))
+    End Sub
+
+    <Fact>
     Public Sub Akonto_Rechnung_Vorschau_verbucht_nichts_Erstellen_verbucht_den_Akontobetrag()
         Anlegen(97106, 1)
         Dim id As Integer = CInt(Wert("insert into akonto (nrbehandlung, nrfaktura, betrag, aktiv) values (@p1, 0, 40, true) returning id", 97106))

@@ -37,7 +37,7 @@ End Module
 ''' <summary>
 ''' Klickt, solange es lebt, in jedem offenen modalen Dialog den Knopf mit dem Text knopf
 ''' (WinForms-Timer, läuft also in der Nachrichtenschleife des Dialogs). Mit eingabe schreibt er sie
-''' zuerst in das Eingabefeld des Dialogs (den Dateinamen im Dateidialog).
+''' zuerst in das Eingabefeld des Dialogs (den Dateinamen im Dateidialog, sonst das erste Textfeld).
 ''' </summary>
 Public Class DialogKlicker
     Implements IDisposable
@@ -58,7 +58,8 @@ Public Class DialogKlicker
             Dim b As Button = Alle(f).OfType(Of Button).FirstOrDefault(Function(k) k.Text.Replace("&", "") = knopf)
             If b Is Nothing Then Continue For
             If eingabe IsNot Nothing Then
-                Dim box As ComboBox = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                Dim box As Control = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                If box Is Nothing Then box = Alle(f).FirstOrDefault(Function(c) c.GetType Is GetType(TextBox))
                 If box Is Nothing Then Continue For
                 box.Text = eingabe
             End If
