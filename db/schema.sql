@@ -699,15 +699,6 @@ insert into mailtexte (nrmailtext, bezeichnung, betreff, text) values
     (4, 'Auftragsbestätigung', 'Ihre Auftragsbestätigung', 'Guten Tag' || E'\n\n' || 'Im Anhang erhalten Sie unsere Auftragsbestätigung.' || E'\n\n' || 'Freundliche Grüsse'),
     (5, 'Lieferschein',        'Ihr Lieferschein',         'Guten Tag' || E'\n\n' || 'Im Anhang erhalten Sie den Lieferschein.' || E'\n\n' || 'Freundliche Grüsse');
 
--- ---------------------------------------------------------------------------
--- Issue 3
--- ---------------------------------------------------------------------------
-
-
--- ---------------------------------------------------------------------------
--- Issue 4
--- ---------------------------------------------------------------------------
-
 -- Column titles of the patient window's tabs Finanzen, Recall, Journal and Dokumente.
 insert into spaltendaten (tabelle, spalte, spaltentitel, sichtbar, reihenfolge) values
     ('Faktura',           'nrfaktura',     'Rechnung',     true,  1),
@@ -734,33 +725,13 @@ insert into spaltendaten (tabelle, spalte, spaltentitel, sichtbar, reihenfolge) 
     ('dms_dokument',      'dateiname',     'Datei',        true,  3),
     ('dms_dokument',      'erstellt_am',   'Erstellt am',  true,  4);
 
-
--- ---------------------------------------------------------------------------
--- Issue 5
--- ---------------------------------------------------------------------------
-
 -- "select top 1 * from akonto order by erstellt_am desc" (new advance payment) means the newest row; SQL Server
 -- sorts a NULL last there, PostgreSQL first, so an advance payment always gets its creation time.
 alter table akonto alter column erstellt_am set default now();
 
-
--- ---------------------------------------------------------------------------
--- Issue 6
--- ---------------------------------------------------------------------------
-
 -- Invoice type "Dentotar": choosing it presets the Dentotar report types (estyp default_bei_.._dentotar)
 -- and the standard law (Benhandungdetail cbboxNRRGtyp).
 insert into rgtyp (nrrgtyp, bezd, nrabrechnungstyp, aktiv) values (3, 'Dentotar', 1, true);
-
-
--- ---------------------------------------------------------------------------
--- Issue 7
--- ---------------------------------------------------------------------------
-
-
--- ---------------------------------------------------------------------------
--- Issue 8
--- ---------------------------------------------------------------------------
 
 -- Printer of each report, set from a printer profile (frmAuswertungen.Chenge_Profile); '' = default printer.
 alter table auswertung add column drucker varchar default '';
