@@ -55,7 +55,7 @@ Partial Public Class Behandlung
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
-    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles tsamnew.Click
+    Private Sub tsamnew_Click(sender As Object, e As EventArgs) Handles tsamnew.Click
         NeueBehandlungToolStripMenuItem1_Click(sender, e)
     End Sub
     Private Sub tsamdelete_Click(sender As Object, e As EventArgs) Handles tsamdelete.Click
@@ -98,7 +98,7 @@ Partial Public Class Behandlung
     End Sub
 
     Private Sub ToolStripMenuItem18_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem18.Click
-        BehandlunKopierenToolStripMenuItem1_Click(sender, e)
+        BehandlungKopierenToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub ToolStripMenuItem20_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem20.Click
@@ -315,7 +315,6 @@ Partial Public Class Behandlung
         frmAkonto.ShowDialog()
         If frmAkonto.DialogResult = Windows.Forms.DialogResult.OK Then
             Dim dbakonto As New clsDB
-            Dim dssdfa As New DataSet
             ' The filter id=-1 matches no existing row, so only the table schema is loaded for the
             ' new row.
             dbakonto.Get_Tabledata("Akonto", "where id=-1", "", "", False, Nothing)
@@ -441,7 +440,7 @@ Partial Public Class Behandlung
         load_data()
     End Sub
 
-    Private Sub C1Aktonto_MouseDown(sender As Object, e As MouseEventArgs) Handles c1akonto.MouseDown
+    Private Sub c1akonto_MouseDown(sender As Object, e As MouseEventArgs) Handles c1akonto.MouseDown
         Try
             ' A right-click first moves the current row to the row under the pointer, so the
             ' context menu acts on the clicked row. If that move fails, the exception is ignored

@@ -79,7 +79,7 @@ Partial Public Class Behandlung
 
             If TypeOf C Is CheckedListBox Then
                 Dim t As CheckedListBox = C
-                AddHandler t.ItemCheck, AddressOf ChecketListBoxChange
+                AddHandler t.ItemCheck, AddressOf CheckedListBoxChange
             End If
         Next
 
@@ -98,7 +98,7 @@ Partial Public Class Behandlung
         End If
     End Sub
 
-    Private Sub ChecketListBoxChange(sender As Object, e As ItemCheckEventArgs)
+    Private Sub CheckedListBoxChange(sender As Object, e As ItemCheckEventArgs)
         Me.HasChanges = True
     End Sub
 

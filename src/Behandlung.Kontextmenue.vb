@@ -561,7 +561,7 @@ Partial Public Class Behandlung
     ''' <summary>
     ''' 4 is the status a reset cost estimate returns to in Behandlung_Zurücksetzen.
     ''' </summary>
-    Private Sub NeuerKostenvoranschalgToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeuerKostenvoranschlagToolStripMenuItem.Click
+    Private Sub NeuerKostenvoranschlagToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeuerKostenvoranschlagToolStripMenuItem.Click
         Neue_Behandlung(4)
     End Sub
 

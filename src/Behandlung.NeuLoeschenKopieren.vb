@@ -86,7 +86,7 @@ Partial Public Class Behandlung
     ''' Kopiert den gewählten Eintrag mit seinen aktiven Leistungen als neuen offenen Eintrag
     ''' (Behandlung Status 1, Kostenvoranschlag Status 4) mit Beginn heute.
     ''' </summary>
-    Private Sub BehandlunKopierenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles BehandlungKopierenToolStripMenuItem.Click
+    Private Sub BehandlungKopierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BehandlungKopierenToolStripMenuItem.Click
         If treebehandlungen.SelectedNode Is Nothing OrElse CInt(treebehandlungen.SelectedNode.Tag) <= 0 Then Exit Sub
         Dim alt As Integer = CInt(treebehandlungen.SelectedNode.Tag)
         Dim db As New clsDB

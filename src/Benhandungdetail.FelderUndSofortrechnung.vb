@@ -269,7 +269,7 @@ Partial Public Class Benhandungdetail
             End If
         End If
         Dim text As String
-        Dim xx As MsgBoxResult
+        Dim antwort As MsgBoxResult
         If Not akontovorschau Then
             ' For a cost estimate, mail text 1 is replaced by 3.
             If status = 5 And Mailtext = 1 Then Mailtext = 3
@@ -279,14 +279,14 @@ Partial Public Class Benhandungdetail
                 text = "Rechnung drucken und verbuchen?"
             End If
             If Not IgnorePrint Then
-                xx = MsgBox(text, MsgBoxStyle.YesNo + MsgBoxStyle.Question)
+                antwort = MsgBox(text, MsgBoxStyle.YesNo + MsgBoxStyle.Question)
             Else
-                xx = MsgBoxResult.Yes
+                antwort = MsgBoxResult.Yes
             End If
         Else
-            xx = MsgBoxResult.Yes
+            antwort = MsgBoxResult.Yes
         End If
-        If xx = MsgBoxResult.Yes Then
+        If antwort = MsgBoxResult.Yes Then
             Dim erste_Rechnung As Boolean = True
             ' A cost estimate is never passed to Fakturierung as a first invoice.
             If status = 5 Then erste_Rechnung = False
@@ -310,16 +310,16 @@ Partial Public Class Benhandungdetail
                 ' Example: with 3 instalments, main report A and follow report B, the output is
                 ' A(1), B(1), A(2), A(3). B runs only after the first instalment, and A is
                 ' restored afterwards.
-                For fakcoumter As Integer = 1 To AnzahlRaten
+                For rate As Integer = 1 To AnzahlRaten
                     ' When a recipient is set, report 9999 runs once before the first instalment.
                     ' FakturaNr is then reset so the main report starts from 0 again.
-                    If fakcoumter = 1 And Not Empfaenger = "" Then
+                    If rate = 1 And Not Empfaenger = "" Then
 
                         Dim ersteRechnungH As New frmReportView(9999, False, "Vorschau Rechung", " where nrbehandlung = " & Behandlungsnr.ToString, Behandlungsnr.ToString, alsPDF)
                         ersteRechnungH.Visible = False
                         ersteRechnungH.Show()
                         ersteRechnungH.Visible = False
-                        ersteRechnungH.Fakturierung(9999, Behandlungsnr, "", fakcoumter, 0, 0, False)
+                        ersteRechnungH.Fakturierung(9999, Behandlungsnr, "", rate, 0, 0, False)
                         ersteRechnungH.Close()
                         Globals.FakturaNr = 0
                     End If
@@ -327,9 +327,9 @@ Partial Public Class Benhandungdetail
                     Rechnung.Visible = False
                     Rechnung.Show()
                     Rechnung.Visible = False
-                    Rechnung.Fakturierung(NrreportToPrint, Behandlungsnr, "", fakcoumter, 0, 0, erste_Rechnung)
+                    Rechnung.Fakturierung(NrreportToPrint, Behandlungsnr, "", rate, 0, 0, erste_Rechnung)
                     Rechnung.Close()
-                    If AnzahlRaten > 1 And fakcoumter < 2 And nrFolgeReport > 0 Then
+                    If AnzahlRaten > 1 And rate < 2 And nrFolgeReport > 0 Then
                         erste_Rechnung = False
                         NrreportToPrint = nrFolgeReport
                         db.Get_Tabledata("Auswertung", "where auswertungnr=" & nrFolgeReport.ToString, "", "", False, Nothing)
@@ -339,7 +339,7 @@ Partial Public Class Benhandungdetail
                         ersteRechnung.Visible = False
                         ersteRechnung.Show()
                         ersteRechnung.Visible = False
-                        ersteRechnung.Fakturierung(NrreportToPrint, Behandlungsnr, "", fakcoumter, 0, 0, erste_Rechnung)
+                        ersteRechnung.Fakturierung(NrreportToPrint, Behandlungsnr, "", rate, 0, 0, erste_Rechnung)
                         ersteRechnung.Close()
                         erste_Rechnung = True
                         NrreportToPrint = db.Get_ReportNr(cbboxNRESTyp.Text)
@@ -366,7 +366,7 @@ Partial Public Class Benhandungdetail
             End If
 
             ' Item is 1-based. At least one PDF must have been produced by the runs above.
-            Dim tem As clspdfcollectionitem = pdfCollection.Item(1)
+            Dim erstesPdf As clspdfcollectionitem = pdfCollection.Item(1)
             Dim dbDateien As New clsDB
             If akontobuchung Then
                 Try
@@ -376,8 +376,8 @@ Partial Public Class Benhandungdetail
                         ' tagged with the faktura number of the first generated item. The
                         ' generated PDFs are then appended again in their original order.
                         Dim col As New Collection
-                        Dim Cancnt = pdfCollection.Count
-                        For i As Integer = 1 To Cancnt
+                        Dim anzahl = pdfCollection.Count
+                        For i As Integer = 1 To anzahl
                             col.Add(pdfCollection.Item(i))
                         Next
                         pdfCollection.Clear()
@@ -386,7 +386,7 @@ Partial Public Class Benhandungdetail
                             Dim dok As New clsDok
                             Dim dateiname As String = dok.Get_Aktono_Dokument(dro("id"))
                             ' Akonto documents without a file name are left out.
-                            If Not dateiname = "" Then pdfCollection.Add(New clspdfcollectionitem(tem.fakturanr, dateiname))
+                            If Not dateiname = "" Then pdfCollection.Add(New clspdfcollectionitem(erstesPdf.fakturanr, dateiname))
 
                         Next
                         For j As Integer = 1 To col.Count
@@ -402,8 +402,8 @@ Partial Public Class Benhandungdetail
                     dbDateien.Get_Tabledata("Dateien", "", "Select * from behandlungsdateien where nrbehandlung=" & Behandlungsnr.ToString, "", False, Nothing)
                     If dbDateien.dsDaten.Tables(0).Rows.Count > 0 Then
                         Dim col As New Collection
-                        Dim Cancnt = pdfCollection.Count
-                        For i As Integer = 1 To Cancnt
+                        Dim anzahl = pdfCollection.Count
+                        For i As Integer = 1 To anzahl
                             col.Add(pdfCollection.Item(i))
                         Next
                         pdfCollection.Clear()
@@ -411,7 +411,7 @@ Partial Public Class Benhandungdetail
                         For Each dro As DataRow In dbDateien.dsDaten.Tables(0).Rows
                             Dim dateiname As String = dro("Dateiverweis").ToString
                             ' Rows without a file name are left out.
-                            If Not dateiname = "" Then pdfCollection.Add(New clspdfcollectionitem(tem.fakturanr, dateiname))
+                            If Not dateiname = "" Then pdfCollection.Add(New clspdfcollectionitem(erstesPdf.fakturanr, dateiname))
 
                         Next
                         For j As Integer = 1 To col.Count
@@ -427,7 +427,7 @@ Partial Public Class Benhandungdetail
         ' The akonto flag applies to one run only.
         akontobuchung = False
         ' Declined: nothing is archived, opened or mailed.
-        If xx <> MsgBoxResult.Yes Then Exit Sub
+        If antwort <> MsgBoxResult.Yes Then Exit Sub
         Dim n As New clspdfhelper
         ' A cost estimate is archived by treatment number. An invoice is archived from the last
         ' faktura.

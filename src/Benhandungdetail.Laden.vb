@@ -218,7 +218,7 @@ Partial Public Class Benhandungdetail
                 Dim ct As System.Windows.Forms.CheckedListBox = ictl
                 ' ItemCheck fires before the check state changes, so the flag is set even if the
                 ' item ends up unchanged.
-                AddHandler ct.ItemCheck, AddressOf ChecketListBoxChange
+                AddHandler ct.ItemCheck, AddressOf CheckedListBoxChange
             End If
         Next
     End Sub
@@ -238,7 +238,7 @@ Partial Public Class Benhandungdetail
 
     End Sub
 
-    Private Sub ChecketListBoxChange(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub CheckedListBoxChange(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
         HasChanges = True
 
 
@@ -413,22 +413,22 @@ Partial Public Class Benhandungdetail
     ''' </summary>
     Sub check_mailversand(key As Integer)
         lblMailKommunikaton.Visible = False
-        Dim dt As New clsDB
+        Dim dbAdresse As New clsDB
         If key > 49999 Then
-            dt.Get_Tabledata("firma", " where nrfirma=" & key.ToString, "", "", False, Nothing)
+            dbAdresse.Get_Tabledata("firma", " where nrfirma=" & key.ToString, "", "", False, Nothing)
         Else
-            dt.Get_Tabledata("privat", " where nrprivat=" & key.ToString, "", "", False, Nothing)
+            dbAdresse.Get_Tabledata("privat", " where nrprivat=" & key.ToString, "", "", False, Nothing)
 
         End If
 
-        If dt.dsDaten.Tables(0).Rows(0).Item("Mail_Kommunikation") = True Then
+        If dbAdresse.dsDaten.Tables(0).Rows(0).Item("Mail_Kommunikation") = True Then
             lblMailKommunikaton.Visible = True
         End If
         ' Project billing never shows the mail label, whatever the recipient's setting.
         If Applicationtype = ApplicationTypes.Projektabrechnung Then
             lblMailKommunikaton.Visible = False
         End If
-        dt.Dispose()
+        dbAdresse.Dispose()
 
     End Sub
 

@@ -128,8 +128,8 @@ Partial Public Class Benhandungdetail
 
     '****************************  ToolStrip
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        Dim dbFirma As frmFirma
-        Dim dbPatient As Patient
+        Dim firmenfenster As frmFirma
+        Dim patientenfenster As Patient
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -139,15 +139,15 @@ Partial Public Class Benhandungdetail
             ' Guarantor numbers above 49999 open the company form; all others open the patient
             ' form.
             If strPatnr > 49999 Then
-                dbFirma = New frmFirma
-                dbFirma.MdiParent = Globals.Mainweindow
-                dbFirma.Show()
-                dbFirma.Firmanr = strPatnr
+                firmenfenster = New frmFirma
+                firmenfenster.MdiParent = Globals.Mainweindow
+                firmenfenster.Show()
+                firmenfenster.Firmanr = strPatnr
             Else
-                dbPatient = New Patient
-                dbPatient.MdiParent = Globals.Mainweindow
-                dbPatient.Show()
-                dbPatient.PatientNr = strPatnr
+                patientenfenster = New Patient
+                patientenfenster.MdiParent = Globals.Mainweindow
+                patientenfenster.Show()
+                patientenfenster.PatientNr = strPatnr
             End If
         Catch
 

@@ -128,7 +128,7 @@ Public Class Patient
     End Sub
 #End Region
 #Region "Befehls-Buttons"
-    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles tsbtnSave.Click
+    Private Sub tsbtnSave_Click(sender As Object, e As EventArgs) Handles tsbtnSave.Click
         save_data()
     End Sub
     Private Sub tsbtnquit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnquit.Click
@@ -227,21 +227,20 @@ Public Class Patient
         If detail_has_changes() = False Then
             Exit Sub
         End If
-        Dim there_are_more As Integer = 0
         Dim db As clsDB
         db = New clsDB
         Try
             Me.Cursor = Cursors.WaitCursor
             db.Get_Tabledata("Patient", "", "select * from privat where nrprivat=" & Me.PatientNr.ToString, "", False, Nothing)
-            Dim mybranche As String = ""
-            mybranche &= db.dsDaten.Tables(0).Rows(0).Item("Name").ToString
-            mybranche &= db.dsDaten.Tables(0).Rows(0).Item("Vorname").ToString
-            mybranche &= db.dsDaten.Tables(0).Rows(0).Item("ort").ToString
+            Dim schluessel As String = ""
+            schluessel &= db.dsDaten.Tables(0).Rows(0).Item("Name").ToString
+            schluessel &= db.dsDaten.Tables(0).Rows(0).Item("Vorname").ToString
+            schluessel &= db.dsDaten.Tables(0).Rows(0).Item("ort").ToString
             ' Steps forward by comparing the concatenated key Name+Vorname+Ort as text, e.g.
             ' "A"+"B"+"C" gives "ABC". With an equal key only a higher number follows, so
             ' patients with the same name, first name and place are passed one after the other.
             ' Quotes are doubled so a name containing ' still forms a valid literal.
-            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort>='" & mybranche.Replace("'", "''") & "' and (name+vorname+ort>@p1 or nrprivat>@p2) order by name, vorname, ort, nrprivat", "", False, New Object() {mybranche, Me.PatientNr})
+            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort>='" & schluessel.Replace("'", "''") & "' and (name+vorname+ort>@p1 or nrprivat>@p2) order by name, vorname, ort, nrprivat", "", False, New Object() {schluessel, Me.PatientNr})
 
             ' At the end of the list the query returns no row, Rows(0) throws, and the catch keeps
             ' the current patient.
@@ -260,20 +259,19 @@ Public Class Patient
         If detail_has_changes() = False Then
             Exit Sub
         End If
-        Dim there_are_more As Integer = 0
         Dim db As clsDB
         db = New clsDB
         Try
             Me.Cursor = Cursors.WaitCursor
             db.Get_Tabledata("Patient", "", "select * from privat where nrprivat=" & Me.PatientNr.ToString, "", False, Nothing)
-            Dim mybranche As String = ""
-            mybranche &= db.dsDaten.Tables(0).Rows(0).Item("Name").ToString
-            mybranche &= db.dsDaten.Tables(0).Rows(0).Item("Vorname").ToString
-            mybranche &= db.dsDaten.Tables(0).Rows(0).Item("ort").ToString
+            Dim schluessel As String = ""
+            schluessel &= db.dsDaten.Tables(0).Rows(0).Item("Name").ToString
+            schluessel &= db.dsDaten.Tables(0).Rows(0).Item("Vorname").ToString
+            schluessel &= db.dsDaten.Tables(0).Rows(0).Item("ort").ToString
 
             ' Mirror of the forward step: <= with every sort column descending returns the nearest
             ' record before the current one, with an equal key only a lower number.
-            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort<='" & mybranche.Replace("'", "''") & "' and (name+vorname+ort<@p1 or nrprivat<@p2) order by name desc, vorname desc, ort desc , nrprivat desc", "", False, New Object() {mybranche, Me.PatientNr})
+            db.Get_Tabledata("Patient", "", "Select top 1 * from privat where name <>'' and nrprivat>0 and name+vorname+ort<='" & schluessel.Replace("'", "''") & "' and (name+vorname+ort<@p1 or nrprivat<@p2) order by name desc, vorname desc, ort desc , nrprivat desc", "", False, New Object() {schluessel, Me.PatientNr})
             Me.PatientNr = db.dsDaten.Tables(0).Rows(0).Item(0)
         Catch ex As Exception
             Me.PatientNr = Me.PatientNr
@@ -283,7 +281,7 @@ Public Class Patient
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnnew.Click
+    Private Sub tsbtnnew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnnew.Click
         If detail_has_changes() = False Then
             Exit Sub
         End If
@@ -406,7 +404,7 @@ Public Class Patient
         End Try
 
     End Sub
-    Private Sub tnVTX_Click(sender As Object, e As EventArgs) Handles btnVTX.Click
+    Private Sub btnVTX_Click(sender As Object, e As EventArgs) Handles btnVTX.Click
         ' The form button reuses the toolbar export, including its field checks.
         tsbtnVTX_Click(sender, e)
     End Sub

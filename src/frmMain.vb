@@ -113,20 +113,20 @@ Public Class frmMain
             Application.Exit()
             End
         End If
-        Dim db18 As New clsDB
-        If UCase(db18.Get_Option(40000, True)) = "TRUE" Then
+        Dim dbOption As New clsDB
+        If UCase(dbOption.Get_Option(40000, True)) = "TRUE" Then
             Applicationtype = ApplicationTypes.Projektabrechnung
             Globals.Productname = "Projekt Administration"
             PatientToolStripMenuItem.Text = "Kunden"
             FirmenToolStripMenuItem.Visible = False
 
         End If
-        db18.Dispose()
+        dbOption.Dispose()
 
-        Dim db12 As New clsDB
+        Dim dbSpalten As New clsDB
 
-        db12.Get_Spaltendata()
-        Spaltendaten = db12.dsDaten.Tables(0)
+        dbSpalten.Get_Spaltendata()
+        Spaltendaten = dbSpalten.dsDaten.Tables(0)
         If frmLogin.Check_User Then
             PatientToolStripMenuItem_Click(sender, e)
         Else
