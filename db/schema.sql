@@ -733,7 +733,7 @@ alter table akonto alter column erstellt_am set default now();
 -- and the standard law (Benhandungdetail cbboxNRRGtyp).
 insert into rgtyp (nrrgtyp, bezd, nrabrechnungstyp, aktiv) values (3, 'Dentotar', 1, true);
 
--- Printer of each report, set from a printer profile (frmAuswertungen.Chenge_Profile); '' = default printer.
+-- Printer of each report, set from a printer profile (frmAuswertungen.Change_Profile); '' = default printer.
 alter table auswertung add column drucker varchar default '';
 
 -- Bank account(s) for the invoices (Programm-Einstellungen, tab Konto).

@@ -179,7 +179,7 @@ Partial Public Class Behandlung
     End Sub
 
     Private Sub ToolStripMenuItem19_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem19.Click
-        Me.Behandungdetail1.Sofortrechung_normal()
+        Me.Behandungdetail1.Sofortrechnung_normal()
     End Sub
 
     Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem24.Click
@@ -388,10 +388,10 @@ Partial Public Class Behandlung
             Dim ClsDok As New clsDok
             ' The document path is opened with its associated program. If that fails, a message
             ' appears only when no path exists, and other failures stay silent.
-            Process.Start(ClsDok.Get_Aktono_Dokument(c1akonto.Columns(0).Value.ToString))
+            Process.Start(ClsDok.Get_Akonto_Dokument(c1akonto.Columns(0).Value.ToString))
         Catch ex As Exception
             Dim ClsDok As New clsDok
-            If ClsDok.Get_Aktono_Dokument(c1akonto.Columns(0).Value.ToString) = "" Then
+            If ClsDok.Get_Akonto_Dokument(c1akonto.Columns(0).Value.ToString) = "" Then
                 MsgBox("Es ist kein Rechnungsdokument für die Anzeige vorhanden.", MsgBoxStyle.Exclamation)
             End If
         End Try

@@ -578,7 +578,7 @@ Partial Public Class Behandlung
 
     Private Sub SofortRechnungDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SofortRechnungDruckenToolStripMenuItem.Click
 
-        Behandungdetail1.Sofortrechung_normal()
+        Behandungdetail1.Sofortrechnung_normal()
 
     End Sub
 

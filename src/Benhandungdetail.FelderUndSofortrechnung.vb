@@ -248,7 +248,7 @@ Partial Public Class Benhandungdetail
     Public Sub Sofortrechnung_als_pdf(Optional alsMail As Boolean = False, Optional Mailtext As Integer = 0)
         Sofortrechnung(True, alsMail, Mailtext)
     End Sub
-    Public Sub Sofortrechung_normal()
+    Public Sub Sofortrechnung_normal()
         Sofortrechnung(False, False, 0)
     End Sub
     ''' <summary>
@@ -384,7 +384,7 @@ Partial Public Class Benhandungdetail
 
                         For Each dro As DataRow In dbDateien.dsDaten.Tables(0).Rows
                             Dim dok As New clsDok
-                            Dim dateiname As String = dok.Get_Aktono_Dokument(dro("id"))
+                            Dim dateiname As String = dok.Get_Akonto_Dokument(dro("id"))
                             ' Akonto documents without a file name are left out.
                             If Not dateiname = "" Then pdfCollection.Add(New clspdfcollectionitem(erstesPdf.fakturanr, dateiname))
 

@@ -36,7 +36,7 @@ Partial Public Class Benhandungdetail
         blnDentotar = cbboxNrAbrechnungstyp.Text.StartsWith("Dentotar", StringComparison.Ordinal)
         Sortierung = ""
         ' All services of this treatment are loaded for update. Every change below is written back
-        ' by the single Update_Tabeldata call at the end.
+        ' by the single Update_Tabledata call at the end.
         dbLeistung.Get_Tabledata_for_Update("Select * from leistung where Nrbehandlung=" & Me.Behandlungsnr.ToString, False)
 
         ' The scheme is read once, before the loop, so every service uses the same scheme.
@@ -97,7 +97,7 @@ Partial Public Class Benhandungdetail
                 End If
             End If
         Next
-        dbLeistung.Update_Tabeldata()
+        dbLeistung.Update_Tabledata()
         Recalc_Totale()
     End Function
 
@@ -140,12 +140,12 @@ Partial Public Class Benhandungdetail
             ' form.
             If strPatnr > 49999 Then
                 firmenfenster = New frmFirma
-                firmenfenster.MdiParent = Globals.Mainweindow
+                firmenfenster.MdiParent = Globals.Mainwindow
                 firmenfenster.Show()
                 firmenfenster.Firmanr = strPatnr
             Else
                 patientenfenster = New Patient
-                patientenfenster.MdiParent = Globals.Mainweindow
+                patientenfenster.MdiParent = Globals.Mainwindow
                 patientenfenster.Show()
                 patientenfenster.PatientNr = strPatnr
             End If
@@ -265,36 +265,36 @@ Partial Public Class Benhandungdetail
         Select Case typ
 
             Case 1
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 1, 0, False, clspdfhelper.GetEmpfaengerType.FromFaktura)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 0, False, clspdfhelper.GetEmpfaengerType.FromFaktura)
             Case 2
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 1, 1, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 1, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
                 Dim db As New clspdfhelper
             Case 3
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 1, 2, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 2, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
             Case 4
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 1, 3, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 3, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
             Case 5
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 1, 4, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 4, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
             Case 11
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 2, 0, False, clspdfhelper.GetEmpfaengerType.FromFaktura)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 2, 0, False, clspdfhelper.GetEmpfaengerType.FromFaktura)
             Case 12
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 2, 1, True, clspdfhelper.GetEmpfaengerType.FromAuftragsbestaegigung)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 2, 1, True, clspdfhelper.GetEmpfaengerType.FromAuftragsbestaegigung)
             Case 13
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 2, 2, True, clspdfhelper.GetEmpfaengerType.FromAuftragsbestaegigung)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 2, 2, True, clspdfhelper.GetEmpfaengerType.FromAuftragsbestaegigung)
             Case 14
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 2, 3, True, clspdfhelper.GetEmpfaengerType.FromAuftragsbestaegigung)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 2, 3, True, clspdfhelper.GetEmpfaengerType.FromAuftragsbestaegigung)
             Case 15
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 2, 4, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 2, 4, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
             Case 21
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 3, 0, False, clspdfhelper.GetEmpfaengerType.FromFaktura)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 3, 0, False, clspdfhelper.GetEmpfaengerType.FromFaktura)
             Case 22
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 3, 1, True, clspdfhelper.GetEmpfaengerType.FromLieferschein)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 3, 1, True, clspdfhelper.GetEmpfaengerType.FromLieferschein)
             Case 23
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 3, 2, True, clspdfhelper.GetEmpfaengerType.FromLieferschein)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 3, 2, True, clspdfhelper.GetEmpfaengerType.FromLieferschein)
             Case 24
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 3, 3, True, clspdfhelper.GetEmpfaengerType.FromLieferschein)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 3, 3, True, clspdfhelper.GetEmpfaengerType.FromLieferschein)
             Case 25
-                Globals.Rg_Funktionen.Offerte_Auftragsbestaegitigung_Lieferschein(Behandlungsnr, 3, 4, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
+                Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 3, 4, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
         End Select
     End Function
 

@@ -19,14 +19,14 @@ Public Module Globals
 
     Public EVH As New Generic_Event_Handler
     Public sec As DPMSecurity
-    Public Mainweindow As Form
+    Public Mainwindow As Form
 
     Public ActUser As Integer
-    Public LogedIn As Boolean
+    Public LoggedIn As Boolean
     Public Funktionsstufe As Integer
     Public Applicationtype As ApplicationTypes = ApplicationTypes.Praxisabrechnung
     Public Productname As String = "Praxis Administration"
-    Public Auswertungsverzeicnis As String = "Auswertungen"
+    Public Auswertungsverzeichnis As String = "Auswertungen"
     Public encryptkey As String = "DPM2016"
 
     Public OnLoad As Boolean

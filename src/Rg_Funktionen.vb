@@ -65,7 +65,7 @@ Partial Public Module Globals
         ''' aktion 0 Vorschau, 1 PDF, 2 PDF per Mail, 3 Drucken, 4 Entwurf. Mit archivieren wird das
         ''' erzeugte PDF (DMS) mit Empfänger typ archiviert.
         ''' </summary>
-        Public Shared Sub Offerte_Auftragsbestaegitigung_Lieferschein(nrbehandlung As Integer, dokument As Integer, aktion As Integer, archivieren As Boolean, typ As clspdfhelper.GetEmpfaengerType)
+        Public Shared Sub Offerte_Auftragsbestaetigung_Lieferschein(nrbehandlung As Integer, dokument As Integer, aktion As Integer, archivieren As Boolean, typ As clspdfhelper.GetEmpfaengerType)
             Dim titel As String = {"Offerte", "Auftragsbestätigung", "Lieferschein"}(dokument - 1)
             Dim pdf As Boolean = aktion = 1 Or aktion = 2
             Dim vorschau As Boolean = aktion = 0 Or aktion = 4

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Datenzugriff. Get_Tabledata füllt dsDaten mit einer Tabelle und merkt sich Adapter und
 ''' CommandBuilder, damit Update_Data Änderungen und neue Zeilen zurückschreibt;
-''' Get_Tabledata_for_Update / daten / Update_Tabeldata sind dasselbe Paar für einen zweiten Satz.
+''' Get_Tabledata_for_Update / daten / Update_Tabledata sind dasselbe Paar für einen zweiten Satz.
 ''' </summary>
 Public Class clsDB
     Implements IDisposable
@@ -67,7 +67,7 @@ Public Class clsDB
         Return True
     End Function
 
-    Public Sub Update_Tabeldata()
+    Public Sub Update_Tabledata()
         adapterUpdate.Update(daten.Tables(0))
     End Sub
 

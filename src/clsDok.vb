@@ -12,7 +12,7 @@ Public Class clsDok
     End Sub
 
     ''' <summary>Datei des aktiven Dokuments der Akonto-Zahlung id ("" wenn keines).</summary>
-    Public Function Get_Aktono_Dokument(id As Object) As String
+    Public Function Get_Akonto_Dokument(id As Object) As String
         Using db As New clsDB
             Return db.Get_Datavalue("select dateiname from dms_dokument where akontoid=@p1 and aktiv=true order by nrdokument desc limit 1", CInt(id))
         End Using

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Formulare: die Auswertungen (Tabelle auswertung) mit Datei, SQL und Drucker bearbeiten.
 ''' Ein Druckerprofil (Auswertungen\PrinterConfig\*.txt) hat je Zeile "auswertungnr=Drucker"
-''' (leerer Drucker = Standarddrucker); Chenge_Profile trägt diese Drucker bei den Auswertungen ein.
+''' (leerer Drucker = Standarddrucker); Change_Profile trägt diese Drucker bei den Auswertungen ein.
 ''' </summary>
 Public Class frmAuswertungen
     Dim db As New clsDB
@@ -16,7 +16,7 @@ Public Class frmAuswertungen
         db.Update_Data()
     End Sub
 
-    Public Sub Chenge_Profile(datei As String)
+    Public Sub Change_Profile(datei As String)
         If Not IO.File.Exists(datei) Then Exit Sub
         Dim pdb As New clsDB
         pdb.Get_Tabledata("auswertung", "", "", "", False, Nothing)

@@ -10,18 +10,18 @@ Public Class frmLogin
         db.Dispose()
         If nr = "" Then Return False
         ActUser = CInt(nr)
-        LogedIn = True
+        LoggedIn = True
         Return True
     End Function
 
-    ''' <summary>Prüft Login und Kennwort; bei Erfolg sind ActUser und LogedIn gesetzt.</summary>
+    ''' <summary>Prüft Login und Kennwort; bei Erfolg sind ActUser und LoggedIn gesetzt.</summary>
     Public Function Anmelden(login As String, passwort As String) As Boolean
         Dim db As New clsDB
         db.Get_Tabledata("Benutzer", "", "select nrbenutzer from benutzer where aktiv=true and lower(login)=lower(@p1) and passwort=@p2", "", False, New Object() {login, passwort})
         db.Dispose()
         If db.dsDaten.Tables(0).Rows.Count = 0 Then Return False
         ActUser = db.dsDaten.Tables(0).Rows(0)("nrbenutzer")
-        LogedIn = True
+        LoggedIn = True
         Return True
     End Function
 

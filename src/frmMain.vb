@@ -105,7 +105,7 @@ Public Class frmMain
         End If
 
 
-        Mainweindow = Me
+        Mainwindow = Me
 
 
         If check_db_connection() = False Then
@@ -239,7 +239,7 @@ Public Class frmMain
 
         cbboxPrinterConfig.Items.Clear()
 
-        Dim myPath As String = Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig"
+        Dim myPath As String = Application.StartupPath & "\" & Auswertungsverzeichnis & "\PrinterConfig"
 
         Dim di As New System.IO.DirectoryInfo(myPath)
         cbboxPrinterConfig.Items.Clear()
@@ -374,9 +374,9 @@ Public Class frmMain
 
     Private Sub AbmeldenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbmeldenToolStripMenuItem.Click
         If MsgBox("Möchten Sie sich abmelden?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            LogedIn = False
+            LoggedIn = False
 
-            Do Until LogedIn = True
+            Do Until LoggedIn = True
                 Dim frm As New frmLogin
                 frm.ShowDialog()
             Loop
@@ -418,9 +418,9 @@ Public Class frmMain
 
     Private Sub cbboxPrinterConfig_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxPrinterConfig.SelectedIndexChanged
         If MsgBox("Druckereinstellungen anpassen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            Dim pt As String = Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig\" & cbboxPrinterConfig.Text
+            Dim pt As String = Application.StartupPath & "\" & Auswertungsverzeichnis & "\PrinterConfig\" & cbboxPrinterConfig.Text
             Dim form As New frmAuswertung
-            frmAuswertungen.Chenge_Profile(pt)
+            frmAuswertungen.Change_Profile(pt)
 
         End If
     End Sub

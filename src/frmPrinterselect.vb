@@ -36,7 +36,7 @@ Public Class frmPrinterselect
         For Each row As DataRow In CType(grdDrucker.DataSource, DataTable).Rows
             zeilen.Add(row("auswertungnr").ToString & "=" & row("drucker").ToString)
         Next
-        IO.File.WriteAllLines(Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig\" & profil.Trim & ".txt", zeilen)
+        IO.File.WriteAllLines(Application.StartupPath & "\" & Auswertungsverzeichnis & "\PrinterConfig\" & profil.Trim & ".txt", zeilen)
         Globals.EVH.Fire_Refresh_PrinterConfig()
     End Sub
 

@@ -135,7 +135,7 @@ Public Class frmReportView
     Friend Sub Drucken(fakturanr As Integer, pdf As Boolean, vorschau As Boolean, ParamArray zusatz() As DataTable)
         Using db As New clsDB, rep As New FastReport.Report
             db.Get_Tabledata("Daten", "", Statement & " " & Where, "", False, If(Where.Contains("@p1"), CObj(CLng(Key)), Nothing))
-            rep.Load(Auswertungsverzeicnis & "\" & Vorlage)
+            rep.Load(Auswertungsverzeichnis & "\" & Vorlage)
             rep.RegisterData(db.dsDaten.Tables(0), "Daten")
             For Each t As DataTable In zusatz
                 rep.RegisterData(t, If(t Is Nothing, "", t.TableName))

@@ -215,8 +215,8 @@ Public Class BehandlungTests
         dok.Save_Akonto_Document(id, "/tmp/akonto_a.pdf")
         dok.Save_Akonto_Document(id, "/tmp/akonto_b.pdf")
         dok.Save_Akonto_Document(id, "")
-        Assert.Equal("/tmp/akonto_b.pdf", dok.Get_Aktono_Dokument(id))
-        Assert.Equal("", dok.Get_Aktono_Dokument(-1))
+        Assert.Equal("/tmp/akonto_b.pdf", dok.Get_Akonto_Dokument(id))
+        Assert.Equal("", dok.Get_Akonto_Dokument(-1))
         ' Ersetzen: der Dateidialog abgebrochen, nach einer früheren Wahl, lässt das Dokument
         b.c1akonto.Bookmark = b.c1akonto.DataSource.Rows.IndexOf(b.c1akonto.DataSource.Select("id=" & id)(0))
         b.OpenFileDialog1.FileName = "/tmp/akonto_frueher.pdf"
@@ -224,7 +224,7 @@ Public Class BehandlungTests
         Using New DialogKlicker("Cancel")
             b.RechnungsDokumentErsetzenToolStripMenuItem.PerformClick()
         End Using
-        Assert.Equal("/tmp/akonto_b.pdf", dok.Get_Aktono_Dokument(id))
+        Assert.Equal("/tmp/akonto_b.pdf", dok.Get_Akonto_Dokument(id))
     End Sub
 
 End Class

@@ -88,7 +88,7 @@ Public Class HauptfensterTests
 
     <Fact>
     Public Sub Gespeichertes_Druckerprofil_erscheint_im_Hauptfenster_und_wird_angewendet()
-        Dim datei As String = Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig\i8profil.txt"
+        Dim datei As String = Application.StartupPath & "\" & Auswertungsverzeichnis & "\PrinterConfig\i8profil.txt"
         Using main As New frmMain, frm As New frmPrinterselect
             frm.Show()
             Assert.True(frm.txtProfil.Width >= 100, "Profilname nicht eingebbar")

@@ -13,7 +13,7 @@ Public Class StartTests
             Assert.Equal(1, k.Geklickt)
         End Using
         Assert.True(License.DemoMode)
-        Assert.True(Globals.LogedIn)
+        Assert.True(Globals.LoggedIn)
         Dim p As Patient = f.MdiChildren.OfType(Of Patient).Single
         Assert.Equal(Wert("select nrprivat from privat where nrprivat>0 order by name, vorname, ort, nrprivat limit 1"), p.PatientNr.ToString)
         Assert.Equal(DPM2016.My.MySettings.Default.SoftwareType & " - " & Globals.Databasename, f.Text)
@@ -68,11 +68,11 @@ Public Class StartTests
     <Fact>
     Public Sub Anmeldung_mit_falschem_Kennwort_wird_abgelehnt()
         Dim frm As New frmLogin
-        Globals.LogedIn = False
+        Globals.LoggedIn = False
         Assert.False(frm.Anmelden("admin", "falsch"))
-        Assert.False(Globals.LogedIn)
+        Assert.False(Globals.LoggedIn)
         Assert.True(frm.Anmelden("admin", "admin"))
-        Assert.True(Globals.LogedIn)
+        Assert.True(Globals.LoggedIn)
         AddHandler frm.Shown, Sub() frm.Close()
         Assert.Equal(DialogResult.Abort, frm.ShowDialog())
     End Sub

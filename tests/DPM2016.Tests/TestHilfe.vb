@@ -12,7 +12,7 @@ Public Module TestHilfe
             DPM2016.My.MySettings.Default.ConnectionString = "Host=localhost;Port=5432;Database=" & name & ";Username=dpm;Password=dpm"
         End If
         ' Der Testhost ist Application.StartupPath; dort erwartet das Programm die Druckerprofile.
-        IO.Directory.CreateDirectory(Application.StartupPath & "\" & Auswertungsverzeicnis & "\PrinterConfig")
+        IO.Directory.CreateDirectory(Application.StartupPath & "\" & Auswertungsverzeichnis & "\PrinterConfig")
     End Sub
 
     Public Function Wert(sql As String, Optional parameter As Object = "") As String
