@@ -363,7 +363,7 @@ Partial Public Class Behandlung
     ''' service pane before it reloads. CDbl throws if the point value field is not a number.
     ''' </summary>
     Public Sub refresh_tabs()
-        Leistungen1.TaxPunkte = CType(CInt(Behandungdetail1.cbboxNrtaxpunkt.SelectedValue), Leistungen.Taxpunkttyp)
+        Leistungen1.TaxPunkte = CType(Behandungdetail1.cbboxNrtaxpunkt.SelectedValue, Leistungen.Taxpunkttyp)
         Leistungen1.Frankenwert = CDbl(Behandungdetail1.mtxtTaxpunktwert.Text)
         Leistungen1.behandler = CInt(Behandungdetail1.cbboxnrbehandler.SelectedValue)
         Leistungen1.Behandlungnr = Behandungdetail1.Behandlungsnr

@@ -383,7 +383,7 @@ Partial Public Class Behandlung
     ''' it, and Cancel or Abort leaves without closing.
     ''' </summary>
     Public Sub Behandlung_Abschliessen(nrbehandlung As Integer, Optional show_recall As Boolean = True)
-        InAbschluss = 0
+        InAbschluss = False
         Dim isKVA As Boolean = False
         Dim db As clsDB = New clsdb
         Dim behandlungsnummer As Integer = CType(treebehandlungen.SelectedNode.Tag, Integer)
@@ -478,7 +478,7 @@ Partial Public Class Behandlung
         Else
             db.Dispose()
         End If
-        InAbschluss = 0
+        InAbschluss = False
 
     End Sub
 

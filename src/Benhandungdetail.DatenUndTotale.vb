@@ -219,10 +219,10 @@ Partial Public Class Benhandungdetail
                     With CType(ctl, DevComponents.Editors.DateTimeAdv.DateTimeInput)
                         ' Dates before 1901, such as the MinValue shown for an empty date, are
                         ' stored as NULL.
-                        If CDate(.Value).Year < 1901 Then
+                        If .Value.Year < 1901 Then
                             r.Item(c.ColumnName) = System.DBNull.Value
                         Else
-                            r.Item(c.ColumnName) = CDate(.Value)
+                            r.Item(c.ColumnName) = .Value
                         End If
                     End With
 

@@ -391,7 +391,7 @@ Partial Public Class Benhandungdetail
 
                 txtAnsprechpartner.Text = txtGLN_Liste.Text
                 txtunserereferenz.Text = txtFallnummer.Text
-                chkOhneMwst.Checked = txtDiagnose.Text.ToString = "True"
+                chkOhneMwst.Checked = txtDiagnose.Text = "True"
             Catch ex As Exception
                 txtAnsprechpartner.Text = ""
                 txtunserereferenz.Text = ""

@@ -21,15 +21,12 @@ Partial Public Class Benhandungdetail
     '**********************  Leistung ****************************************
     Private Function Leistungen_Aktualisieren() As Object
 
-        Dim dbExtern As New clsDB
         Dim dbLeistung As New clsDB
         Dim strKriterium As String
         Dim Sortierung As String
 
         Dim oDataView As Data.DataView
         Dim blnDentotar As Boolean
-
-        Dim Taxpunktdatabase As String
 
         ' Only billing types whose text starts with "Dentotar" are recalculated. For other types
         ' the rows are still loaded and written back, but unchanged.
@@ -268,7 +265,6 @@ Partial Public Class Benhandungdetail
                 Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 0, False, clspdfhelper.GetEmpfaengerType.FromFaktura)
             Case 2
                 Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 1, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
-                Dim db As New clspdfhelper
             Case 3
                 Globals.Rg_Funktionen.Offerte_Auftragsbestaetigung_Lieferschein(Behandlungsnr, 1, 2, True, clspdfhelper.GetEmpfaengerType.FromOfferte)
             Case 4

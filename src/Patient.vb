@@ -116,7 +116,7 @@ Public Class Patient
             SuperTabControl1.Tabs.Item("Stammdaten").Visible = True
             SuperTabControl1.Tabs.Item("Stammdaten_Firma").Visible = False
         End If
-        If UCase(dbv.Get_Option("60020", True)) = "FALSE" Then
+        If UCase(dbv.Get_Option(60020, True)) = "FALSE" Then
             dbv.Dispose()
             Exit Sub
         Else
@@ -429,7 +429,6 @@ Public Class Patient
     End Sub
 
     Public Function Create_temp_form()
-        Dim ua As frmdummy
         Return Nothing
     End Function
 

@@ -419,7 +419,6 @@ Public Class frmMain
     Private Sub cbboxPrinterConfig_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbboxPrinterConfig.SelectedIndexChanged
         If MsgBox("Druckereinstellungen anpassen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim pt As String = Application.StartupPath & "\" & Auswertungsverzeichnis & "\PrinterConfig\" & cbboxPrinterConfig.Text
-            Dim form As New frmAuswertung
             frmAuswertungen.Change_Profile(pt)
 
         End If
@@ -526,8 +525,7 @@ Public Class frmMain
 
 
         Try
-            Dim DirectoryPath As String = PreViewDir
-            Dim arrFileNames() As String = System.IO.Directory.GetFiles(DirectoryPath, "*.*", IO.SearchOption.TopDirectoryOnly)
+            Dim arrFileNames() As String = System.IO.Directory.GetFiles(PreViewDir, "*.*", IO.SearchOption.TopDirectoryOnly)
 
             For Each fileName As String In arrFileNames
                 Try

@@ -1,3 +1,0 @@
-Public Class frmdummy
-
-End Class
