@@ -36,6 +36,7 @@ Partial Class dmstest
         'txtPatientnr
         '
         Me.txtPatientnr.Name = "txtPatientnr"
+        Me.txtPatientnr.TextBox.MinimumSize = New System.Drawing.Size(120, 0)
         Me.txtPatientnr.Size = New System.Drawing.Size(120, 25)
         '
         'ClsDokumente1
